@@ -1,0 +1,4 @@
+Partial Class frmTraHanNom
+    Inherits System.Windows.Forms.Form
+
+End Class
