@@ -12,7 +12,7 @@ Public Class frmEditAuto
         If TB_Nom.Name = Me.ActiveControl.Name Then 'read KB in CTTH
             selection = Trim(TB_Nom.SelectedText)
             If selection = "" Then
-                selection = Word.checkWordFromAuto(TB_Nom, (TB_Nom.SelectionStart))
+                selection = checkWordFromAuto(TB_Nom, (TB_Nom.SelectionStart))
             End If
         End If
 

@@ -6,78 +6,8 @@ Imports Microsoft.Win32
 Partial Public Class frmTraHanNom
     Inherits System.Windows.Forms.Form
 
-    WithEvents globalHooks As GlobalHook
+    WithEvents globalHooks As New GlobalHook
 
-    Private Sub InstallHooks()
-        globalHooks.InstallHooks()
-    End Sub
-    Private Sub RemoveHooks()
-        globalHooks.RemoveHooks()
-    End Sub
-    Private Sub globalHooks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles globalHooks.KeyDown
-        ' Every key is ignored while Word.SendKeyed is True, so nothing is queued during that
-        ' time.
-        If Word.SendKeyed = False Then
-            ' Cleared on each key so that only a combination from this press can start the timer.
-            Word.Key_SetFunction = ""
-            Dim Modifiers = e.Modifiers
-            If e.Control Then
-                Select Case e.KeyCode
-                    Case Keys.Space
-                        Word.Key_SetFunction = "Control_Space"
-                        Select Case Word.Active_SetFunction
-                            Case "ActiveQLHS"
-                                ' In ActiveQLHS mode Control+Space is cleared here and never
-                                ' starts the timer.
-                                Word.Key_SetFunction = ""
-                            Case "ActiveEditAuto"
-                                e.SuppressKeyPress = False
-                                e.Handled = True
-                        End Select
-                    Case Keys.LShiftKey, Keys.RShiftKey
-                        Word.Key_SetFunction = "Control_Shift"
-                    Case Keys.LMenu, Keys.RMenu
-                        Word.Key_SetFunction = "Control_Alt"
-                End Select
-            ElseIf (e.Alt = False And e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F10) And (e.Shift = False And e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F10) Then
-                If Me.WindowState = FormWindowState.Normal Then
-                    ' Keys.F1 is 112, so F1 gives 1 and F10 gives 10, the same 1..10 range that
-                    ' Arr_Cmd_Put, Arr_TB_Put and Arr_LB_Put use.
-                    Cmd_Id = e.KeyValue - 111
-                    Word.Key_SetFunction = "Key_F1toF10"
-                    e.Handled = True 'Prevent Key F5 type word
-                End If
-            End If
-
-            ' The Alt and Shift blocks run after the Control block and can overwrite its value, so
-            ' the last match wins.
-            If e.Alt Then
-                Select Case e.KeyCode
-                    Case Keys.RControlKey, Keys.LControlKey
-                        Word.Key_SetFunction = "Control_Alt"
-                    Case Keys.LShiftKey, Keys.RShiftKey
-                        Word.Key_SetFunction = "Alt_Shift"
-                    Case Keys.S
-                        Word.Key_SetFunction = "Alt_S"
-                End Select
-            End If
-
-            If e.Shift Then
-                Select Case e.KeyCode
-                    Case Keys.LControlKey, Keys.RControlKey
-                        Word.Key_SetFunction = "Control_Shift"
-                    Case Keys.LMenu, Keys.RMenu
-                        Word.Key_SetFunction = "Alt_Shift"
-                End Select
-            End If
-
-            ' The action itself runs later from TimerRunFunction, not inside the hook's KeyDown
-            ' handler.
-            If Word.Key_SetFunction <> "" Then
-                TimerRunFunction.Enabled = True
-            End If
-        End If
-    End Sub
 
     ''' <summary>
     ''' Index 0 of each array is left unused so that the indexes match F1 to F10.
@@ -122,28 +52,9 @@ Partial Public Class frmTraHanNom
             Arr_TB_Put(n).Font = New System.Drawing.Font("chu nom khai", 22, System.Drawing.FontStyle.Regular)
         Next
     End Sub
-    Public Sub LoadAutoReplace()
-        Dim sCon As String = Path_Basic & "\data\Number.dbf"
-        Dim sSQL As String = ""
-        sSQL = "select ID,ID_Str,Nom,* from AutoReplace ORDER BY ID ASC"
-
-        If con_HanNom.State = ConnectionState.Closed Then
-            ketnoi_Num(sCon)
-        End If
-
-        ' The adapter and table are rebuilt on each call, which replaces any earlier entries.
-        da_Num_Repl = Nothing
-        da_Num_Repl = New System.Data.OleDb.OleDbDataAdapter(sSQL, con_Num)
-
-        dt_Num_Repl = Nothing
-        dt_Num_Repl = New System.Data.DataTable
-        da_Num_Repl.Fill(dt_Num_Repl)
-
-        Dim nRows As Int32 = dt_Num_Repl.Rows.Count
+    Private Sub TraHanNom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     End Sub
-    Private Sub TraHanNom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-    End Sub
-    Private Sub TraHanNom_HandleCreated(sender As Object, e As EventArgs)
+    Private Sub TraHanNom_HandleCreated(sender As Object, e As EventArgs) Handles MyBase.HandleCreated
         Dim TraHanHandle As IntPtr = New IntPtr(0)
         Dim TraNomHandle As IntPtr = New IntPtr(0)
         TraHanHandle = WinAPI.FindWindow(vbNullString, "TraHanNom: Nom - Viet")
@@ -155,7 +66,7 @@ Partial Public Class frmTraHanNom
             ExitMain = True
         End If
     End Sub
-    Private Sub TraHanNomForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TraHanNomForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Table_Select = "Nom_Viet"
         Main() 'Check Open Database
 
@@ -170,6 +81,7 @@ Partial Public Class frmTraHanNom
         Show_Main = True
         LoadAutoReplace()
         TB_InPut.Focus()
+        ReadOptionfile()
 
         ' The appended fields make sure indexes 0 to 2 exist; for example "0" becomes "0|1|1|1",
         ' so the two missing options default to True.
@@ -179,91 +91,6 @@ Partial Public Class frmTraHanNom
         CheckBox_Full.Checked = CBool(arrFormOpt(0))
         MNU_ConvertNumber.Checked = CBool(arrFormOpt(1))
         Check_AutoIns.Checked = CBool(arrFormOpt(2))
-    End Sub
-    Protected Overrides Sub WndProc(ByRef m As Message)
-        Select Case m.Msg
-            ' 1024 is WM_USER; these messages only go to BS.Receive and never reach the base
-            ' WndProc.
-            Case 1024
-                BS.Receive(m.LParam)
-            Case Else
-                MyBase.WndProc(m)
-        End Select
-    End Sub
-    Private Sub BS_StringOK(ByVal Result As String) Handles BS.StringOK
-        ' The padding makes sure indexes 1 and 3 exist; for example "tratu_finish|1234" gives
-        ' handle 1234 and clipboard text "0".
-        Dim strChoice = Result + "|0|0|0"
-        Dim arrChoice() As String
-        arrChoice = strChoice.Split("|")
-        If arrChoice.Count > 0 Then
-            Dim chose As String = arrChoice(0)
-            Select Case chose
-                Case Is = "tratu_finish"
-                    OpacityTime = OpacityValueTop
-                    Me.Opacity = 1 'Form enable click on Form -->Click parent first
-                    Word.App_QLHSHandle = Int(arrChoice(1))
-                    Word.wordClipbStr = arrChoice(3)
-                    Word.Active_SetFunction = "ActiveQLHS"
-                    ' Auto insert is switched on before Key_Control_Space_Fun runs.
-                    If Check_AutoIns.Checked = False Then
-                        Check_AutoIns.Checked = True
-                    End If
-                    Key_Control_Space_Fun()
-                Case Is = "showmain"
-                    If Me.WindowState = FormWindowState.Minimized Then
-                        Me.WindowState = FormWindowState.Normal
-                    End If
-                Case Is = "hide2tray"
-                    If Me.WindowState = FormWindowState.Normal Then
-                        Me.WindowState = FormWindowState.Minimized
-                    End If
-                Case Is = "exit"
-                    Me.Close()
-                Case Else
-            End Select
-        End If
-    End Sub
-    Private Sub MNU_AutoIns_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MNU_AutoIns.Click
-        Check_AutoIns.Checked = Not (Check_AutoIns.Checked)
-    End Sub
-    Private Sub Check_AutoIns_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check_AutoIns.CheckedChanged
-        ' No loop here, because MNU_AutoIns is handled on Click, not on CheckedChanged.
-        MNU_AutoIns.Checked = Check_AutoIns.Checked
-        If Check_AutoIns.Checked = True Then
-            ToolTip.SetToolTip(Check_AutoIns, "Insert word: Auto")
-            Check_AutoIns.BackColor = System.Drawing.Color.DeepPink
-        Else
-            Check_AutoIns.BackColor = System.Drawing.Color.DodgerBlue
-            ToolTip.SetToolTip(Check_AutoIns, "Insert word: Disable")
-        End If
-    End Sub
-    Private Sub ToggleButton_Replace_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleButton_Replace.CheckedChanged
-        If ToggleButton_Replace.Checked = True Then
-            ToggleButton_Replace.BackColor = System.Drawing.Color.Indigo
-            frmAutoreplace.Show(Me)
-        Else
-            ToggleButton_Replace.BackColor = System.Drawing.Color.ForestGreen
-            frmAutoreplace.Close()
-        End If
-        ' Keeps the menu tick in step with the toggle button after the form is shown or closed.
-        MNU_Replace.Checked = ToggleButton_Replace.Checked
-
-    End Sub
-    Private Sub TB_InPut_KeyDown(sender As Object, e As KeyEventArgs) Handles TB_InPut.KeyDown
-        ' KeyDown fires before KeyPress, so this flag decides whether KeyPress swallows the
-        ' character.
-        KeyEntered = False
-
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Space Then
-            KeyEntered = True
-        End If
-    End Sub
-    Private Sub TB_InPut_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TB_InPut.KeyPress
-        If KeyEntered Then
-            ' Enter and Space are not typed into the input box.
-            e.Handled = True
-        End If
     End Sub
     Private Sub cmd_Han_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Han.Click, MNU_Han.Click
         ' Table_Select must be set before OpenRecort runs, and the title matches the text searched

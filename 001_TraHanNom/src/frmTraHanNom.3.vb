@@ -10,7 +10,7 @@ Imports Microsoft.VisualBasic
 Partial Public Class frmTraHanNom
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents BS As BuildString
+    Private WithEvents BS As New BuildString
 
     Private Sub cmd_Nom_Click(sender As Object, e As EventArgs) Handles cmd_Nom.Click, MNU_Nom.Click
         ' Table_Select must be set before OpenRecort, since both the query and the later updates

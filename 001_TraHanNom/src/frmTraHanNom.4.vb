@@ -217,6 +217,16 @@ Partial Public Class frmTraHanNom
     End Sub
 
     ''' <summary>
+    ''' Reads back what SaveOptionfile writes: line one into Check_Option, line two as the position.
+    ''' </summary>
+    Public Sub ReadOptionfile()
+        Dim LineTxt() As String = File.ReadAllLines(Path_Basic + "\data\Option.ini")
+        Check_Option = LineTxt(0)
+        Dim arrLocation() As String = Split(LineTxt(1), "|")
+        Me.Location = New Point(CInt(arrLocation(0)), CInt(arrLocation(1)))
+    End Sub
+
+    ''' <summary>
     ''' One handler serves nearly every control, so dragging from any of them moves the form.
     ''' TB_InPut is not listed, so drags cannot start there.
     ''' </summary>

@@ -74,12 +74,11 @@ Partial Public Class frmTraHanNom
     Private KeyEntered As Boolean
 
     ''' <summary>
-    ''' These arrays are declared without bounds, so they stay Nothing until an array is assigned.
-    ''' Indexing them before that throws NullReferenceException.
+    ''' Slots 1 to 10 hold the result controls; Asign_BT_TB_LB fills them.
     ''' </summary>
-    Private Arr_Cmd_Put() As Button
-    Private Arr_TB_Put() As Button
-    Private Arr_LB_Put() As Label
+    Private Arr_Cmd_Put(10) As Button
+    Private Arr_TB_Put(10) As Button
+    Private Arr_LB_Put(10) As Label
 
     ''' <summary>
     ''' This starts as MouseButtons.None until it is set.

@@ -70,15 +70,16 @@ Module modul_ketnoi
     End Sub
 
     ''' <summary>
-    ''' Criteria is a complete SQL statement, not a WHERE clause. FileNameHamNomLib must already be
-    ''' set, as Main does.
+    ''' Criteria is a complete SQL statement, not a WHERE clause, and Viet is the value of its one
+    ''' parameter. FileNameHamNomLib must already be set, as Main does.
     ''' </summary>
-    Public Sub OpenRecort_findComp(ByVal Criteria As String)
+    Public Sub OpenRecort_findComp(ByVal Criteria As String, ByVal Viet As String)
         Dim BindSource_findComp As BindingSource
         If con_findComp.State = 0 Then
             ketnoi_findComp(FileNameHamNomLib)
         End If
         da_findComp = New OleDbDataAdapter(Criteria, con_findComp)
+        da_findComp.SelectCommand.Parameters.AddWithValue("@Viet", Viet)
         dt_findComp = New DataTable
         da_findComp.Fill(dt_findComp)
         BindSource_findComp = New BindingSource

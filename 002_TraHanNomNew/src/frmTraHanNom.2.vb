@@ -277,7 +277,7 @@ Partial Public Class frmTraHanNom
         End If
     End Sub
 
-    Private WithEvents BS As BuildString
+    Private WithEvents BS As New BuildString
     Public Sub SendApp_PutCmd(ByVal TextIn As String)
         If TextIn <> "" Then
             ' Insertion goes to one of three places: the EditAuto box, the records application or

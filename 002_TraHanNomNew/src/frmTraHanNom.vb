@@ -24,7 +24,7 @@ Partial Public Class frmTraHanNom
     ''' <summary>
     ''' Hook event handlers fire only while this field holds an instance.
     ''' </summary>
-    Friend WithEvents globalHooks As GlobalHook
+    Friend WithEvents globalHooks As New GlobalHook
     Private KeyEntered As Boolean
     Dim Arr_Cmd_Put() As Button
     Dim Arr_TB_Put() As Button
@@ -34,8 +34,6 @@ Partial Public Class frmTraHanNom
     Dim ConvertArr As Boolean
 
     'Note: ko sua thong so nay vi day la kit do cua phan Fade text
-    Const OpacityValueTop As Integer = 100
-    Const OpacityValueBottom As Integer = -10
     'setup this value acording to your "OpacityValueTop" and "OpacityValueBottom" value
     Dim OpacityTime As Integer
     'this value can be >= 0.01, meaning that if this value is bigger, the Fade text speed is faster

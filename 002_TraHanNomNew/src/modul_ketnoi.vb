@@ -83,16 +83,17 @@ Module modul_ketnoi
         con_findComp.Open()
     End Sub
     ''' <summary>
-    ''' Criteria is run as complete SQL text. Each call builds a new table and rebinds the grid in
-    ''' frmMenufindComp.
+    ''' Criteria is run as complete SQL text, with Viet as its one parameter. Each call builds a new
+    ''' table and rebinds the grid in frmMenufindComp.
     ''' </summary>
-    Sub OpenRecort_findComp(ByVal Criteria As String)
+    Sub OpenRecort_findComp(ByVal Criteria As String, ByVal Viet As String)
         Dim SB As BindingSource
         If con_findComp.State = ConnectionState.Closed Then
             Call ketnoi_findComp(FileNameHamNomLib)
         End If
 
         da_findComp = New OleDb.OleDbDataAdapter(Criteria, con_findComp)
+        da_findComp.SelectCommand.Parameters.AddWithValue("@Viet", Viet)
         dt_findComp = New DataTable
         da_findComp.Fill(dt_findComp)
 
