@@ -105,6 +105,10 @@ Namespace Global.System.Data.OleDb
                 sp.SourceColumn = p.SourceColumn
                 sp.SourceVersion = p.SourceVersion
                 sp.Value = p.Value
+                Select Case p.OleDbType
+                    Case OleDbType.Boolean : sp.DbType = DbType.Boolean
+                    Case OleDbType.Numeric : sp.DbType = DbType.Decimal
+                End Select
                 cmd.Parameters.Add(sp)
             Next
             Return cmd

@@ -90,6 +90,7 @@ Public Class frmAutoreplace
         AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
         AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
 
+        LoadData = True
         DGV_AutoReplase.DataSource = Nothing
         If Repl_Edit = True Then
             ' In edit mode the edit form opens only when the saved index lies inside dt_Num_Repl.

@@ -72,6 +72,7 @@ Public Class frmAutoreplace
         ' rows.
         Main_s.AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
         Main_s.AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
+        LoadData = True
         DGV_AutoReplase.DataSource = Nothing
         ' Editing opens the editor only for a selected row that exists in the table. Adding always
         ' opens it.
