@@ -61,7 +61,7 @@ Public Class WordSelection
 
     Public Property Start As Integer
         Get
-            Return Math.Min(Anchor, Active)
+            Return Clamp(Math.Min(Anchor, Active))
         End Get
         Set(ByVal value As Integer)
             Dim e As Integer = [End]
@@ -72,7 +72,7 @@ Public Class WordSelection
 
     Public Property [End] As Integer
         Get
-            Return Math.Max(Anchor, Active)
+            Return Clamp(Math.Max(Anchor, Active))
         End Get
         Set(ByVal value As Integer)
             Dim s As Integer = Start

@@ -14,10 +14,12 @@ Public Module Strip
     End Function
 
     ''' <summary>
-    ''' Types a syllable into the input box and returns the ten slots' characters.
+    ''' Types a syllable into the input box, with the full list shown, and returns the ten slots'
+    ''' characters.
     ''' </summary>
     Public Function Lookup(ByVal F As frmTraHanNom, ByVal Syllable As String) As String()
         Return UI.Run(Function()
+                          F.CheckBox_Full.Checked = True
                           F.TB_InPut.Text = Syllable
                           Return Slots(F)
                       End Function)

@@ -13,6 +13,7 @@ Public Module UI
         Dim Ready As New ManualResetEvent(False)
         Dim T As New Thread(Sub()
                                 Made = New WindowsFormsSynchronizationContext()
+                                AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine("Window thread: " & e.Exception.ToString())
                                 Ready.Set()
                                 Application.Run()
                             End Sub)

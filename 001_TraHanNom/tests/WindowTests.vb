@@ -47,6 +47,7 @@ Public Class WindowTests
                    Assert.False(Again.CheckBox_Full.Checked)
                    Assert.Equal(New Point(40, 60), Again.Location)
                    Again.CheckBox_Full.Checked = True
+                   Again.SaveOptionfile()
                End Sub)
     End Sub
 End Class
