@@ -55,8 +55,11 @@ Public Class WordSelection
         Doc = document
     End Sub
 
+    ''' <summary>
+    ''' As in Word, the selection stays before the story's closing paragraph mark.
+    ''' </summary>
     Private Function Clamp(ByVal value As Integer) As Integer
-        Return Math.Max(0, Math.Min(value, Doc.Text.Length))
+        Return Math.Max(0, Math.Min(value, Doc.Text.Length - 1))
     End Function
 
     Public Property Start As Integer

@@ -177,6 +177,6 @@ Public Class HotkeyTests
         UI.Run(Sub() F.ToggleButton_Ins.Checked = True)
         UI.Run(Sub() F.WindowState = FormWindowState.Minimized)
         Assert.True(UI.WaitFor(Function() Word.Active_SetFunction = "ActiveOther" AndAlso Not F.ToggleButton_Ins.Checked))
-        UI.Run(Sub() F.WindowState = FormWindowState.Normal)
+        Strip.Main()
     End Sub
 End Class

@@ -44,6 +44,7 @@ Public Class ReplaceTests
         Assert.Equal("Bạn có chắc chắn muốn xóa không ?", UI.AnswerMessageBox(DialogResult.Yes))
         UI.WaitFor(Function() A.DGV_AutoReplase.Rows.Count = 4)
         Assert.Null(Query("Number.dbf", Nom))
+        UI.Run(Sub() A.Close())
     End Sub
 
     <Fact>

@@ -5,12 +5,18 @@ Imports TraHanNom
 ''' </summary>
 Public Module Strip
     Public Function Main() As frmTraHanNom
-        Return UI.Run(Function()
+        Dim Started As Boolean = False
+        Dim Shown As frmTraHanNom = UI.Run(Function()
                           Dim F As frmTraHanNom = Global.TraHanNom.My.MyProject.Forms.frmTraHanNom
-                          If Not F.Visible Then F.Show()
+                          Started = Not F.Visible OrElse F.WindowState <> FormWindowState.Normal
+                          F.Show()
                           F.WindowState = FormWindowState.Normal
                           Return F
                       End Function)
+        ' The window manager takes a moment to map or restore a window, and meanwhile drops a
+        ' request to minimize it.
+        If Started Then Threading.Thread.Sleep(1000)
+        Return Shown
     End Function
 
     ''' <summary>

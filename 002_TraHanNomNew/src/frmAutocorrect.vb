@@ -2,7 +2,8 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' The autocorrect list that findArray applies through AutocorrectStr while the switch is on. Rows
-''' are added, changed and deleted in the grid and written to the Autocorrect table of Number.dbf.
+''' are added, changed and deleted with the two boxes and written to the Autocorrect table of
+''' Number.dbf.
 ''' </summary>
 Public Class frmAutocorrect
 
@@ -31,12 +32,32 @@ Public Class frmAutocorrect
         CB_Autocorrect.Checked = frmTraHanNom.MNU_Autocorrect.Checked
     End Sub
 
-    Private Sub DGV_Autocorrect_DefaultValuesNeeded(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles DGV_Autocorrect.DefaultValuesNeeded
-        e.Row.Cells("ID").Value = CheckNullInt(dt_Num_Correct.Compute("Max(ID)", "")) + 1
+    Private Sub DGV_Autocorrect_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV_Autocorrect.SelectionChanged
+        If DGV_Autocorrect.CurrentRow Is Nothing Then Exit Sub
+        TB_Source.Text = CheckNullStr(DGV_Autocorrect.CurrentRow.Cells("Source").Value)
+        TB_Destination.Text = CheckNullStr(DGV_Autocorrect.CurrentRow.Cells("Destination").Value)
     End Sub
 
-    Private Sub Cmd_Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Save.Click
-        DGV_Autocorrect.EndEdit()
+    Private Sub Cmd_Add_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Add.Click
+        Dim Row As DataRow = dt_Num_Correct.NewRow
+        Row("ID") = CheckNullInt(dt_Num_Correct.Compute("Max(ID)", "")) + 1
+        Row("Source") = TB_Source.Text
+        Row("Destination") = TB_Destination.Text
+        dt_Num_Correct.Rows.Add(Row)
+        da_Num_Correct.Update(dt_Num_Correct)
+    End Sub
+
+    Private Sub Cmd_Edit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Edit.Click
+        If DGV_Autocorrect.CurrentRow Is Nothing Then Exit Sub
+        Dim Row As DataRow = CType(DGV_Autocorrect.CurrentRow.DataBoundItem, DataRowView).Row
+        Row("Source") = TB_Source.Text
+        Row("Destination") = TB_Destination.Text
+        da_Num_Correct.Update(dt_Num_Correct)
+    End Sub
+
+    Private Sub Cmd_Delete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Delete.Click
+        If DGV_Autocorrect.CurrentRow Is Nothing Then Exit Sub
+        CType(DGV_Autocorrect.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
         da_Num_Correct.Update(dt_Num_Correct)
     End Sub
 

@@ -1,0 +1,45 @@
+Imports TraHanNomNew
+
+''' <summary>
+''' The main strip, shown on the window thread as My.Application shows it.
+''' </summary>
+Public Module Strip
+    Public Function Main() As frmTraHanNom
+        Dim Started As Boolean = False
+        Dim Shown As frmTraHanNom = UI.Run(Function()
+                          Dim F As frmTraHanNom = Global.TraHanNomNew.My.MyProject.Forms.frmTraHanNom
+                          Started = Not F.Visible OrElse F.WindowState <> FormWindowState.Normal
+                          F.Show()
+                          F.WindowState = FormWindowState.Normal
+                          Return F
+                      End Function)
+        ' The window manager takes a moment to map or restore a window, and meanwhile drops a
+        ' request to minimize it.
+        If Started Then Threading.Thread.Sleep(1000)
+        Return Shown
+    End Function
+
+    ''' <summary>
+    ''' Closes the strip as its Exit does and starts it again, to read back what it stored.
+    ''' </summary>
+    Public Function Restart() As frmTraHanNom
+        UI.Run(Sub() Main().MNU_Exit.PerformClick())
+        Return Main()
+    End Function
+
+    ''' <summary>
+    ''' Types a syllable into the input box, with the full list shown, and returns the ten slots'
+    ''' characters.
+    ''' </summary>
+    Public Function Lookup(ByVal F As frmTraHanNom, ByVal Syllable As String) As String()
+        Return UI.Run(Function()
+                          F.CheckBox_Full.Checked = True
+                          F.TB_InPut.Text = Syllable
+                          Return Slots(F)
+                      End Function)
+    End Function
+
+    Public Function Slots(ByVal F As frmTraHanNom) As String()
+        Return {F.TB_Put_1, F.TB_Put_2, F.TB_Put_3, F.TB_Put_4, F.TB_Put_5, F.TB_Put_6, F.TB_Put_7, F.TB_Put_8, F.TB_Put_9, F.TB_Put_10}.Select(Function(b) b.Text).ToArray()
+    End Function
+End Module
