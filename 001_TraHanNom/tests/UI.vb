@@ -10,17 +10,24 @@ Public Module UI
 
     Private Function StartThread() As SynchronizationContext
         Dim Made As SynchronizationContext = Nothing
+        Dim Failure As Exception = Nothing
         Dim Ready As New ManualResetEvent(False)
         Dim T As New Thread(Sub()
-                                Made = New WindowsFormsSynchronizationContext()
-                                AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine("Window thread: " & e.Exception.ToString())
-                                Ready.Set()
-                                Application.Run()
+                                Try
+                                    Made = New WindowsFormsSynchronizationContext()
+                                    AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine("Window thread: " & e.Exception.ToString())
+                                Catch ex As Exception
+                                    Failure = ex
+                                Finally
+                                    Ready.Set()
+                                End Try
+                                If Failure Is Nothing Then Application.Run()
                             End Sub)
         T.IsBackground = True
         T.SetApartmentState(ApartmentState.STA)
         T.Start()
         Ready.WaitOne()
+        If Failure IsNot Nothing Then Throw New Exception("No window thread (is DISPLAY set?)", Failure)
         Return Made
     End Function
 

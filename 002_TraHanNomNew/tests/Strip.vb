@@ -13,9 +13,11 @@ Public Module Strip
                           F.WindowState = FormWindowState.Normal
                           Return F
                       End Function)
-        ' The window manager takes a moment to map or restore a window, and meanwhile drops a
+        ' The window manager takes a moment to map, restore or focus a window, and meanwhile drops a
         ' request to minimize it.
-        If Started Then Threading.Thread.Sleep(1000)
+        UI.Run(Sub() Shown.Activate())
+        UI.WaitFor(Function() Form.ActiveForm Is Shown, 5)
+        Threading.Thread.Sleep(If(Started, 1000, 300))
         Return Shown
     End Function
 
@@ -34,6 +36,7 @@ Public Module Strip
     Public Function Lookup(ByVal F As frmTraHanNom, ByVal Syllable As String) As String()
         Return UI.Run(Function()
                           F.CheckBox_Full.Checked = True
+                          F.TB_InPut.Text = ""
                           F.TB_InPut.Text = Syllable
                           Return Slots(F)
                       End Function)
