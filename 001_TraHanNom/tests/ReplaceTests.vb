@@ -1,11 +1,9 @@
-Imports TraHanNom
-
 Public Class ReplaceTests
     Private Function Window() As frmAutoreplace
         Dim F = Strip.Main()
         Return UI.Run(Function()
                           F.ToggleButton_Replace.Checked = True
-                          Return Global.TraHanNom.My.MyProject.Forms.frmAutoreplace
+                          Return My.MyProject.Forms.frmAutoreplace
                       End Function)
     End Function
 
@@ -21,7 +19,7 @@ Public Class ReplaceTests
                    Assert.True(A.Visible)
                    Assert.Equal(4, A.DGV_AutoReplase.Rows.Count)
                    A.Cmd_Add.PerformClick()
-                   Dim E = Global.TraHanNom.My.MyProject.Forms.frmEditAuto
+                   Dim E = My.MyProject.Forms.frmEditAuto
                    Assert.Equal("5", E.TB_ID.Text)
                    E.TB_ThayThe.Text = "NMQTA"
                    E.TB_Nom.Text = "南無觀世音"
@@ -33,7 +31,7 @@ Public Class ReplaceTests
         UI.Run(Sub()
                    SelectRow(A, 4)
                    A.Cmd_Edit.PerformClick()
-                   Dim E = Global.TraHanNom.My.MyProject.Forms.frmEditAuto
+                   Dim E = My.MyProject.Forms.frmEditAuto
                    Assert.Equal("NMQTA", E.TB_ThayThe.Text)
                    E.TB_Nom.Text = "南無觀世音菩薩"
                    E.cmd_Ok.PerformClick()

@@ -1,13 +1,12 @@
-Imports TraHanNom
-
 ''' <summary>
-''' The main strip, shown once on the window thread as My.Application shows it.
+''' The main strip of the program under test (imported by its test project), shown on the window
+''' thread as My.Application shows it.
 ''' </summary>
 Public Module Strip
     Public Function Main() As frmTraHanNom
         Dim Started As Boolean = False
         Dim Shown As frmTraHanNom = UI.Run(Function()
-                          Dim F As frmTraHanNom = Global.TraHanNom.My.MyProject.Forms.frmTraHanNom
+                          Dim F As frmTraHanNom = My.MyProject.Forms.frmTraHanNom
                           Started = Not F.Visible OrElse F.WindowState <> FormWindowState.Normal
                           F.Show()
                           F.WindowState = FormWindowState.Normal
@@ -19,6 +18,14 @@ Public Module Strip
         UI.WaitFor(Function() Form.ActiveForm Is Shown, 5)
         Threading.Thread.Sleep(If(Started, 1000, 300))
         Return Shown
+    End Function
+
+    ''' <summary>
+    ''' Closes the strip as its Exit does and starts it again, to read back what it stored.
+    ''' </summary>
+    Public Function Restart() As frmTraHanNom
+        UI.Run(Sub() Main().MNU_Exit.PerformClick())
+        Return Main()
     End Function
 
     ''' <summary>
@@ -38,3 +45,20 @@ Public Module Strip
         Return {F.TB_Put_1, F.TB_Put_2, F.TB_Put_3, F.TB_Put_4, F.TB_Put_5, F.TB_Put_6, F.TB_Put_7, F.TB_Put_8, F.TB_Put_9, F.TB_Put_10}.Select(Function(b) b.Text).ToArray()
     End Function
 End Module
+
+''' <summary>
+''' A window standing in for QLHS: it gathers the strings posted to it.
+''' </summary>
+Public Class QlhsWindow
+    Inherits Form
+    Public WithEvents BS As New BuildString
+    Public Got As String = ""
+
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = 1024 Then BS.Receive(m.LParam) Else MyBase.WndProc(m)
+    End Sub
+
+    Private Sub BS_StringOK(ByVal Result As String) Handles BS.StringOK
+        Got = Result
+    End Sub
+End Class

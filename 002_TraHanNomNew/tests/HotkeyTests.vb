@@ -136,29 +136,12 @@ Public Class HotkeyTests
                End Sub)
     End Sub
 
-    ''' <summary>
-    ''' A window standing in for QLHS: it gathers the strings posted to it.
-    ''' </summary>
-    Private Class Receiver
-        Inherits Form
-        Public WithEvents BS As New BuildString
-        Public Got As String = ""
-
-        Protected Overrides Sub WndProc(ByRef m As Message)
-            If m.Msg = 1024 Then BS.Receive(m.LParam) Else MyBase.WndProc(m)
-        End Sub
-
-        Private Sub BS_StringOK(ByVal Result As String) Handles BS.StringOK
-            Got = Result
-        End Sub
-    End Class
-
     <Fact>
     Public Sub MessagesFromQlhs_HideShowConvertAndExit()
         Dim F = Strip.Main()
         Dim Sender As New BuildString
         Dim Qlhs = UI.Run(Function()
-                              Dim R As New Receiver
+                              Dim R As New QlhsWindow
                               R.CreateControl()
                               Return R
                           End Function)
