@@ -7,7 +7,7 @@ Public Class DictionaryTests
         UI.Run(Sub()
                    F.MNU_TuDien.PerformClick()
                    Assert.True(F.MNU_TuDien.Checked)
-                   Dim D = Global.TraHanNom.My.MyProject.Forms.frmMenufindComp
+                   Dim D = Program.Forms.frmMenufindComp
                    Assert.True(D.Visible)
                    D.TB_TRatu.Text = "Phật*"
                    Assert.Equal(2, D.DGV_findComp.Rows.Count)

@@ -3,7 +3,7 @@ Public Class ReplaceTests
         Dim F = Strip.Main()
         Return UI.Run(Function()
                           F.ToggleButton_Replace.Checked = True
-                          Return My.MyProject.Forms.frmAutoreplace
+                          Return Program.Forms.frmAutoreplace
                       End Function)
     End Function
 
@@ -19,7 +19,7 @@ Public Class ReplaceTests
                    Assert.True(A.Visible)
                    Assert.Equal(4, A.DGV_AutoReplase.Rows.Count)
                    A.Cmd_Add.PerformClick()
-                   Dim E = My.MyProject.Forms.frmEditAuto
+                   Dim E = Program.Forms.frmEditAuto
                    Assert.Equal("5", E.TB_ID.Text)
                    E.TB_ThayThe.Text = "NMQTA"
                    E.TB_Nom.Text = "南無觀世音"
@@ -31,7 +31,7 @@ Public Class ReplaceTests
         UI.Run(Sub()
                    SelectRow(A, 4)
                    A.Cmd_Edit.PerformClick()
-                   Dim E = My.MyProject.Forms.frmEditAuto
+                   Dim E = Program.Forms.frmEditAuto
                    Assert.Equal("NMQTA", E.TB_ThayThe.Text)
                    E.TB_Nom.Text = "南無觀世音菩薩"
                    E.cmd_Ok.PerformClick()

@@ -1,12 +1,12 @@
 ''' <summary>
-''' The main strip of the program under test (imported by its test project), shown on the window
-''' thread as My.Application shows it.
+''' The main strip of the program under test (imported by its test project, with its My.MyProject as
+''' Program), shown on the window thread as My.Application shows it.
 ''' </summary>
 Public Module Strip
     Public Function Main() As frmTraHanNom
         Dim Started As Boolean = False
         Dim Shown As frmTraHanNom = UI.Run(Function()
-                          Dim F As frmTraHanNom = My.MyProject.Forms.frmTraHanNom
+                          Dim F As frmTraHanNom = Program.Forms.frmTraHanNom
                           Started = Not F.Visible OrElse F.WindowState <> FormWindowState.Normal
                           F.Show()
                           F.WindowState = FormWindowState.Normal
@@ -43,6 +43,38 @@ Public Module Strip
 
     Public Function Slots(ByVal F As frmTraHanNom) As String()
         Return {F.TB_Put_1, F.TB_Put_2, F.TB_Put_3, F.TB_Put_4, F.TB_Put_5, F.TB_Put_6, F.TB_Put_7, F.TB_Put_8, F.TB_Put_9, F.TB_Put_10}.Select(Function(b) b.Text).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Opens the Edit Auto box with its Nom text in focus, as the auto-replace window's Add does.
+    ''' </summary>
+    Public Function OpenEditAuto(ByVal F As frmTraHanNom) As frmEditAuto
+        Dim E = UI.Run(Function()
+                           Main_s.Repl_Edit = False
+                           Dim Box = Program.Forms.frmEditAuto
+                           Box.Show(F)
+                           Box.Activate()
+                           Box.ActiveControl = Box.TB_Nom
+                           Return Box
+                       End Function)
+        Assert.True(UI.WaitFor(Function() Active_SetFunction = "ActiveEditAuto"))
+        Return E
+    End Function
+
+    ''' <summary>
+    ''' A key as the keyboard hook reports it to the strip.
+    ''' </summary>
+    Public Sub Press(ByVal F As frmTraHanNom, ByVal Keys As Keys)
+        UI.CallPrivate(F, "globalHooks_KeyDown", Nothing, New KeyEventArgs(Keys))
+    End Sub
+
+    Public Function CtrlSpace(ByVal F As frmTraHanNom, ByVal E As frmEditAuto, ByVal Text As String, ByVal Expected As String) As Boolean
+        UI.Run(Sub()
+                   E.TB_Nom.Text = Text
+                   E.TB_Nom.SelectionStart = Text.Length
+                   Press(F, Keys.Control Or Keys.Space)
+               End Sub)
+        Return UI.WaitFor(Function() E.TB_Nom.Text = Expected, 5)
     End Function
 End Module
 

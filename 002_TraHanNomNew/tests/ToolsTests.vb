@@ -53,7 +53,7 @@ Public Class ToolsTests
                    F.cmd_Nom.PerformClick()
                    Assert.Equal("", F.findArray("nguoi"))
                    F.MNU_Autocorrect.PerformClick()
-                   Dim A = Global.TraHanNomNew.My.MyProject.Forms.frmAutocorrect
+                   Dim A = Program.Forms.frmAutocorrect
                    A.TB_Source.Text = "nguoi"
                    A.TB_Destination.Text = "ngươi"
                    A.Cmd_Add.PerformClick()
@@ -67,7 +67,7 @@ Public Class ToolsTests
                End Sub)
         Assert.Equal("người", Query("Number.dbf", "SELECT Destination FROM Autocorrect WHERE Source = 'nguoi'"))
         UI.Run(Sub()
-                   Dim A = Global.TraHanNomNew.My.MyProject.Forms.frmAutocorrect
+                   Dim A = Program.Forms.frmAutocorrect
                    A.Cmd_Delete.PerformClick()
                    A.Close()
                End Sub)

@@ -6,7 +6,7 @@ Public Class WindowTests
         Dim F = Strip.Main()
         UI.Run(Sub()
                    F.MNU_TuDien_1.PerformClick()
-                   Dim D = Global.TraHanNomNew.My.MyProject.Forms.frmMenufindComp
+                   Dim D = Program.Forms.frmMenufindComp
                    D.TB_TRatu.Text = "Phật*"
                    Assert.Equal(2, D.DGV_findComp.Rows.Count)
                    D.Close()
@@ -40,7 +40,7 @@ Public Class WindowTests
         UI.Run(Sub()
                    F.ToggleButton_Replace.Checked = False
                    F.MNU_Replace_1.PerformClick()
-                   Assert.True(Global.TraHanNomNew.My.MyProject.Forms.frmAutoreplace.Visible)
+                   Assert.True(Program.Forms.frmAutoreplace.Visible)
                    F.MNU_Replace_1.PerformClick()
                    F.mnuExit.PerformClick()
                    Assert.True(F.IsDisposed)
