@@ -1,6 +1,7 @@
 ' Stand-in for Jet OLE DB (System.Data.OleDb), which Mono does not implement. The library files are
 ' SQLite files; the work is handed on to Mono.Data.Sqlite. Parameters bind by position as in Jet,
-' and Jet's Yes/No and the bare column name Check are read as Jet means them.
+' and Jet's Yes/No and the bare column name Check are read as Jet means them. As in Jet, True is
+' stored as -1, so chosen rows sort first.
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
@@ -91,13 +92,18 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' Jet's text as SQLite reads it: placeholders (? or @name) become positional ?, Yes/No
-        ''' become 1/0 and the bare column Check is bracketed.
+        ''' Jet's text as SQLite reads it: placeholders (? or @name) become positional ?, negated
+        ''' for a Boolean parameter (SQLite binds True as 1), Yes/No become -1/0 and the bare column
+        ''' Check is bracketed.
         ''' </summary>
         Friend Function ToSqlite() As SqliteCommand
-            Dim sql As String = Regex.Replace(CommandText, "@\w+", "?")
+            Dim Index As Integer = -1
+            Dim sql As String = Regex.Replace(CommandText, "@\w+|\?", Function(m)
+                                                                          Index += 1
+                                                                          Return If(Index < Parameters.Count AndAlso Parameters(Index).OleDbType = OleDbType.Boolean, "-?", "?")
+                                                                      End Function)
             sql = Regex.Replace(sql, "(?<!\[)\bCheck\b(?!\])", "[Check]", RegexOptions.IgnoreCase)
-            sql = Regex.Replace(sql, "\bYes\b", "1", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "\bYes\b", "-1", RegexOptions.IgnoreCase)
             sql = Regex.Replace(sql, "\bNo\b", "0", RegexOptions.IgnoreCase)
             Dim cmd As New SqliteCommand(sql, Connection.Inner)
             For Each p As OleDbParameter In Parameters

@@ -808,13 +808,15 @@ Module WordInput
     Public Function toRTFFontsExt(ByVal StrEXT As String) As Object
         Dim ntoText As String
         ntoText = ""
+        ' RTF's \uN takes a signed 16-bit N, so units above &H7FFF (surrogates) are written negative.
+        Dim SignedW = Function(C As String) AscW(C) - If(AscW(C) > &H7FFF, &H10000, 0)
 
         Select Case Len(StrEXT)
             Case 1
-                ntoText = "\u" & AscW(Mid$(StrEXT, 1, 1)) & "?"
+                ntoText = "\u" & SignedW(Mid$(StrEXT, 1, 1)) & "?"
 
             Case 2
-                ntoText = "\u" & AscW(Mid$(StrEXT, 1, 1)) & "?" & "\u" & AscW(Mid$(StrEXT, 2, 1)) & "?"
+                ntoText = "\u" & SignedW(Mid$(StrEXT, 1, 1)) & "?" & "\u" & SignedW(Mid$(StrEXT, 2, 1)) & "?"
         End Select
 
         Return ntoText

@@ -339,7 +339,7 @@ Partial Public Class frmTraHanNom
         SendApp_PutCmd(Tewords)
     End Sub
 
-    Shared Function CheckUncheckTratu(ByVal conn As OleDbConnection) As OleDbDataAdapter
+    Shared Function CheckUncheckTratu(ByVal conn As OleDbConnection, ByVal Table As String) As OleDbDataAdapter
         Dim da As New OleDbDataAdapter
         Dim cmd As New OleDbCommand()
         With cmd
@@ -347,7 +347,7 @@ Partial Public Class frmTraHanNom
             .CommandType = CommandType.Text
             ' Rows are matched on their original UniHex and Nom values. Every stored row sharing
             ' both values gets the new Check value.
-            .CommandText = "Update " & Table_Select & " set [Check]=? WHERE [UniHex] = ? and [Nom]=?"
+            .CommandText = "Update " & Table & " set [Check]=? WHERE [UniHex] = ? and [Nom]=?"
             .Parameters.Add("@Check", OleDbType.Boolean, 0, "Check")
             .Parameters.Add("@oldUniHex", OleDbType.VarChar, 0, _
                 "UniHex").SourceVersion = DataRowVersion.Original
@@ -366,7 +366,7 @@ Partial Public Class frmTraHanNom
             .Item("Check") = Checked
             .EndEdit()
         End With
-        da_HanNom = CheckUncheckTratu(con_HanNom)
+        da_HanNom = CheckUncheckTratu(con_HanNom, Table_Select)
         da_HanNom.Update(dt_HanNom)
     End Sub
 

@@ -536,7 +536,7 @@ Finish:
                 mRow.EndEdit()
 
                 ' Each change is written at once, so rows finished before an error stay saved.
-                da_HanNom = CheckUncheckTratu(con_HanNom)
+                da_HanNom = CheckUncheckTratu(con_HanNom, Table)
                 da_HanNom.Update(dt_HanNom)
 
             End If

@@ -62,6 +62,11 @@ Partial Public Class frmTraHanNom
         TB_InPut.Focus()
     End Sub
 
+    Private Sub TraHanNom_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ' The tray icon made in the load goes with the window, or a tray host keeps the program alive.
+        Tray.Dispose()
+    End Sub
+
     Private Sub mnuDisplayForm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDisplayForm.Click
         Me.WindowState = FormWindowState.Normal
         Me.Activate()

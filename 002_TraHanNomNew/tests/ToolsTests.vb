@@ -79,7 +79,8 @@ Public Class ToolsTests
         Dim F = Strip.Main()
         Dim Other As String = IO.Path.Combine(Application.StartupPath, "data", "Other.dbf")
         IO.File.Copy(IO.Path.Combine(Application.StartupPath, "data", "HanNomLib.dbf"), Other, True)
-        Query("Other.dbf", "UPDATE Nom_Viet SET [Check] = 1 WHERE UniHex = '6960'")
+        Query("Other.dbf", "UPDATE Nom_Viet SET [Check] = -1 WHERE UniHex = '6960'")
+        Query("Other.dbf", "UPDATE Han_Viet SET [Check] = -1 WHERE UniHex IN ('56E0', '685F')")
         Dim Connection As Type = GetType(frmTraHanNom).Assembly.GetType("System.Data.OleDb.OleDbConnection")
         UI.Run(Sub()
                    F.cmd_Nom.PerformClick()
@@ -87,10 +88,14 @@ Public Class ToolsTests
                    Con.ConnectionString = "Provider=Microsoft.jet.OLEDB.4.0;data source=" & Other
                    Con.Open()
                    UI.CallPrivate(F, "comparison", "Nom_Viet", Con)
+                   UI.CallPrivate(F, "comparison", "Han_Viet", Con)
                    Con.Close()
                End Sub)
         Assert.Equal(True, Query("HanNomLib.dbf", "SELECT [Check] FROM Nom_Viet WHERE UniHex = '6960'"))
         Assert.Equal(False, Query("HanNomLib.dbf", "SELECT [Check] FROM Nom_Viet WHERE UniHex = '5A7B'"))
+        Assert.Equal(False, Query("HanNomLib.dbf", "SELECT [Check] FROM Nom_Viet WHERE UniHex = '685F'"))
+        Assert.Equal(2L, Query("HanNomLib.dbf", "SELECT COUNT(*) FROM Han_Viet WHERE [Check] = -1 AND UniHex IN ('56E0', '685F')"))
         Query("HanNomLib.dbf", "UPDATE Nom_Viet SET [Check] = 0 WHERE UniHex = '6960'")
+        Query("HanNomLib.dbf", "UPDATE Han_Viet SET [Check] = 0 WHERE UniHex IN ('56E0', '685F')")
     End Sub
 End Class

@@ -5,12 +5,16 @@ Public Class WindowTests
     Public Sub TheDictionaryWindow_SearchesAndClosingUnticksTheMenu()
         Dim F = Strip.Main()
         UI.Run(Sub()
+                   ' Under Khác, as at a start with it remembered, the dictionary comes from its file.
+                   F.cmd_Khac.PerformClick()
+                   modul_ketnoi.con_findComp.Close()
                    F.MNU_TuDien_1.PerformClick()
                    Dim D = Program.Forms.frmMenufindComp
                    D.TB_TRatu.Text = "Phật*"
                    Assert.Equal(2, D.DGV_findComp.Rows.Count)
                    D.Close()
                    Assert.False(F.MNU_TuDien.Checked)
+                   F.cmd_Nom.PerformClick()
                End Sub)
     End Sub
 
