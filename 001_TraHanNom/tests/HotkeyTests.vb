@@ -45,8 +45,6 @@ Public Class HotkeyTests
     <Fact>
     Public Sub FKeysSendTheirSlot_AndAltSHidesAndRestores()
         Dim F = Strip.Main()
-        UI.Run(Sub() F.Activate())
-        UI.WaitFor(Function() Word.Active_SetFunction = "ActiveTraHannom")
         UI.Run(Sub()
                    Strip.Lookup(F, "nam")
                    F.ToggleButton_Ins.Checked = False
@@ -63,8 +61,6 @@ Public Class HotkeyTests
     Public Sub WithInsOnAndQlhsOff_ASlotIsTypedIntoWord_AndWordsAreReadBack()
         Dim F = Strip.Main()
         Dim Doc = WordApplication.Running.ActiveDocument
-        UI.Run(Sub() F.Activate())
-        UI.WaitFor(Function() Word.Active_SetFunction = "ActiveTraHannom")
         UI.Run(Sub()
                    Doc.Text = vbCr
                    Strip.Lookup(F, "nam")

@@ -13,9 +13,10 @@ Public Module Strip
                           Return F
                       End Function)
         ' The window manager takes a moment to map, restore or focus a window, and meanwhile drops a
-        ' request to minimize it.
+        ' request to minimize it: wait until it reports the strip restored and active, and the
+        ' strip's own timer has seen itself in front.
         UI.Run(Sub() Shown.Activate())
-        UI.WaitFor(Function() Form.ActiveForm Is Shown, 5)
+        UI.WaitFor(Function() Shown.WindowState = FormWindowState.Normal AndAlso Form.ActiveForm Is Shown AndAlso Active_SetFunction = "ActiveTraHannom", 5)
         Threading.Thread.Sleep(If(Started, 1000, 300))
         Return Shown
     End Function

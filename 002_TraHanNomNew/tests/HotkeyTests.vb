@@ -44,11 +44,7 @@ Public Class HotkeyTests
     <Fact>
     Public Sub FKeysSendTheirSlot_AndAltSHidesAndRestores()
         Dim F = Strip.Main()
-        UI.Run(Sub()
-                   F.cmd_Nom.PerformClick()
-                   F.Activate()
-               End Sub)
-        UI.WaitFor(Function() WordInput.Active_SetFunction = "ActiveTraHannom")
+        UI.Run(Sub() F.cmd_Nom.PerformClick())
         Dim Slot3 As String = Strip.Lookup(F, "nam")(2)
         UI.Run(Sub()
                    F.ToggleButton_Ins.Checked = False
@@ -66,11 +62,7 @@ Public Class HotkeyTests
         Dim F = Strip.Main()
         Dim Doc = WordApplication.Running.ActiveDocument
         Dim Sel = WordApplication.Running.Selection
-        UI.Run(Sub()
-                   F.cmd_Nom.PerformClick()
-                   F.Activate()
-               End Sub)
-        UI.WaitFor(Function() WordInput.Active_SetFunction = "ActiveTraHannom")
+        UI.Run(Sub() F.cmd_Nom.PerformClick())
         Dim Slot1 As String = Strip.Lookup(F, "người")(0)
         UI.Run(Sub()
                    Doc.Text = vbCr
