@@ -88,7 +88,7 @@ Module Main_s
 
 
         strLoad = "select * from NamALich_Can ORDER BY ID ASC"
-        If con_HanNom.State = ConnectionState.Closed Then
+        If con_Num.State = ConnectionState.Closed Then
             ketnoi_Num(Fn)
         End If
         da_Num_Repl = New OleDb.OleDbDataAdapter(strLoad, con_Num)
@@ -129,7 +129,7 @@ Module Main_s
         Number_HanNom.Tram = "百"
         Number_HanNom.Nghin = "千"
         Number_HanNom.Trieu = "兆"
-        Number_HanNom.Ty = "ty"
+        Number_HanNom.Ty = "秭"
 
         ' A word with no row in Numbers sets its field to an empty string, not to the literal
         ' above.
@@ -151,6 +151,7 @@ Module Main_s
         Number_HanNom.Ty = SetNumberNom("ty")
 
 Err1:
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Critical, "Thông báo")
     End Sub
     Public Function SetNumberNom(ByVal Number_Text As String) As String
         Dim strLoad As String

@@ -37,7 +37,7 @@ Module Number_HanNom
     ''' Index 0 stays unused so X(ii) matches the Mid$ position; input longer than 100 characters
     ''' runs past the array.
     ''' </summary>
-    Public Sub ToByte(ByVal StrIn As String, ByVal X_in As Object)
+    Public Sub ToByte(ByVal StrIn As String, ByRef X_in As Object)
         Dim S As String, ii As Integer
         Dim X(100) As Byte
         For ii = 1 To Len(StrIn)
@@ -96,7 +96,7 @@ Module Number_HanNom
         Tram = "百"
         Nghin = "千"
         Trieu = "兆"
-        Ty = "ty"
+        Ty = "秭"
 
         ' Empty input is treated as zero, which yields Khong alone because both loops are skipped.
         If gia_tri_so.ToString = "" Then

@@ -58,7 +58,8 @@ Module Word
             Case Active_Other
                 ' The clipboard gets the same text and trailing space as the keystrokes.
                 Clipboard.SetText(TratuAuto & " ")
-                SendKeys.Send(TratuAuto & " ")
+                ' Characters that SendKeys reads as key codes are sent in braces as text.
+                SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(TratuAuto, "[+^%~(){}\[\]]", "{$0}") & " ")
 
                 ' Key-up events for Shift, Ctrl and Alt, so none stays logically pressed after the
                 ' text is typed.
@@ -199,12 +200,13 @@ ERROR_HANDLER:
     End Function
     ''' <summary>
     ''' TextBox form of checkWordFromMSWord. Scans use one-character selections, end at the text
-    ''' length, and an empty result puts the caret back at Start.
+    ''' length, and an empty result puts the caret back at Start. An empty box gives "".
     ''' </summary>
     Public Function checkWordFromAuto(ByVal Selection As TextBox, ByRef Start As Integer) As String
         Dim Left As String
         Dim Exited As Boolean = False
         Dim iStart, iEnd As Integer
+        If Selection.TextLength = 0 Then Return ""
 
         If Selection.SelectionStart < Selection.TextLength Then
             Selection.SelectionLength = 1
@@ -302,7 +304,7 @@ ERROR_HANDLER:
         Exited = False
         Do While Not Exited
             SendKeys.Send("+{LEFT}")
-            SendKeys.Send("^c")
+            SendKeys.SendWait("^c")
             tempStr = Left(Clipboard.GetText, 1)
             If (tempStr = "" Or iEnd = Clipboard.GetText.Length) Then
                 Exited = True
@@ -326,10 +328,11 @@ ERROR_HANDLER:
         SendKeys.Send("{RIGHT}")
         ''Searching Foward  - Find Last Character
         Exited = False
+        iEnd = 0
 
         Do While Not Exited
             SendKeys.Send("+{RIGHT}")
-            SendKeys.Send("^c")
+            SendKeys.SendWait("^c")
             tempStr = Microsoft.VisualBasic.Right(Clipboard.GetText, 1)
             If (tempStr = "" Or iEnd = Clipboard.GetText.Length) Then
                 Exited = True
@@ -358,12 +361,12 @@ ERROR_HANDLER:
     Public Sub checkWordOther()
         SendKeyed = True
         Clipboard.Clear()
-        SendKeys.Send("^(C)")
+        SendKeys.SendWait("^(C)")
         Dim Temp As String = Clipboard.GetText
         If Temp = "" Then
             SendKeys.Send("^{RIGHT}")
             SendKeys.Send("^+{LEFT}")
-            SendKeys.Send("^(C)")
+            SendKeys.SendWait("^(C)")
         End If
         SendKeyed = False
     End Sub

@@ -67,7 +67,7 @@ Public Class frmAutoreplace
 
     Private Sub DGV_AutoReplase_DoubleClick(sender As Object, e As System.EventArgs) Handles DGV_AutoReplase.DoubleClick
         ''------------------------------------------------------
-        If AutoReplceDGV_SelectRow < DGV_AutoReplase.Rows.Count Then
+        If AutoReplceDGV_SelectRow >= 0 And AutoReplceDGV_SelectRow < DGV_AutoReplase.Rows.Count Then
             ''------------------------------------------------------
             Dim row As DataGridViewRow = DGV_AutoReplase.SelectedRows(0)
             Dim Str As String = CStr(row.Cells("Nom").Value)
@@ -86,9 +86,9 @@ Public Class frmAutoreplace
     Private Sub DGV_AutoReplase_Edit()
         Me.Hide()
         ' The position is saved before unbinding, because the grid loses it once DataSource is
-        ' cleared. Load rebinds and restores it.
+        ' cleared. Load rebinds and restores it. An empty grid has no current cell to save.
         AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
-        AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
+        If DGV_AutoReplase.CurrentCell IsNot Nothing Then AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
 
         LoadData = True
         DGV_AutoReplase.DataSource = Nothing
@@ -168,7 +168,7 @@ Public Class frmAutoreplace
     End Sub
 
     Private Sub DGV_AutoReplase_SelectionChanged(sender As Object, e As System.EventArgs) Handles DGV_AutoReplase.SelectionChanged
-        If LoadData = False Then
+        If LoadData = False And DGV_AutoReplase.CurrentCell IsNot Nothing Then
             AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
             AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
         End If

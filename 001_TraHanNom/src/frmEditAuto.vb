@@ -65,6 +65,7 @@ Public Class frmEditAuto
         ' empty.
         If TB_ID.Text.Trim = "" Or TB_ThayThe.Text.Trim = "" Then
             MsgBox("Phải nhập đầy đủ thông tin!", MsgBoxStyle.Information)
+            Exit Sub
         Else
             frmAutoreplace.LoadData = True
             If Repl_Edit Then

@@ -137,7 +137,7 @@ Partial Public Class frmTraHanNom
                     Arr_LB_Put(iCmd).Text = ""
                 Next
                 iCmd = 10
-                For i = (Paegs + 1) * 10 To (Paegs * 10) - 1 Step -1
+                For i = (Paegs + 1) * 10 To (Paegs * 10) + 1 Step -1
                     If i <= dt_HanNom.Rows.Count Then
                         Arr_Cmd_Put(iCmd).Enabled = True
                         Arr_TB_Put(iCmd).Enabled = True
@@ -245,7 +245,6 @@ Partial Public Class frmTraHanNom
                 CheckUncheckTranNom(True)
             Case ConCMD_Remove_MENU
                 CheckUncheckTranNom(False)
-                Me.Dispose()
             Case Else
                 ' do nothing
         End Select
@@ -354,8 +353,10 @@ Partial Public Class frmTraHanNom
         Dim row As DataRow
         Dim rows() As DataRow
         ' Single quotes are doubled so a quote inside UniHex cannot end the filter literal. If no
-        ' row matches, rows(0) throws; if several match, only the first is changed.
+        ' row matches, such as a converted number, nothing changes; if several match, only the
+        ' first is changed.
         rows = dt_HanNom.Select("UniHex='" & Replace(UniHexChecked, "'", "''") & "'")
+        If rows.Length = 0 Then Exit Sub
         row = rows(0)
         row.BeginEdit()
         row("Check") = Checked

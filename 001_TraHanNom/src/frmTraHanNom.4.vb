@@ -85,8 +85,8 @@ Partial Public Class frmTraHanNom
         NumIn = StrIn.Substring(1, StrIn.Length - 1)
         Select Case TypeFind
             Case "N"
-                If IsNumeric(NumIn) = True And Val(NumIn) > 0 Then
-                    ' CInt throws on values beyond the Integer range.
+                ' Years beyond the Integer range that CInt takes find no match.
+                If IsNumeric(NumIn) = True And Val(NumIn) > 0 And Val(NumIn) <= Integer.MaxValue Then
                     Defaul = Nam_Hannom.NamAmLich(CInt(Val(NumIn))) + Nam_Hannom.Nien
                 End If
             Case "T"

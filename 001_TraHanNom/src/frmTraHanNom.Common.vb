@@ -80,7 +80,7 @@ Partial Public Class frmTraHanNom
         Dim sSQL As String = ""
         sSQL = "select ID,ID_Str,Nom,* from AutoReplace ORDER BY ID ASC"
 
-        If con_HanNom.State = ConnectionState.Closed Then
+        If con_Num.State = ConnectionState.Closed Then
             ketnoi_Num(sCon)
         End If
 

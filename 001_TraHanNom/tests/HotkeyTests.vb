@@ -20,7 +20,11 @@ Public Class HotkeyTests
                    Strip.Press(F, Keys.Control Or Keys.Space)
                End Sub)
         Assert.True(UI.WaitFor(Function() E.TB_Nom.Text = "năm 二十五歲"))
-        UI.Run(Sub() E.Close())
+        UI.Run(Sub()
+                   E.TB_Nom.Text = ""
+                   Assert.Equal("", E.ReadEditAuto())
+                   E.Close()
+               End Sub)
     End Sub
 
     <Fact>
@@ -77,6 +81,31 @@ Public Class HotkeyTests
                    Sel.Start = 0
                    Sel.End = 3
                    Assert.Equal("xin", Word.ImportFromWord())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnotherWindowsSelectionOrWord_IsReadThroughTheCopyKey()
+        Strip.Main()
+        Dim Box As TextBox = Nothing
+        Dim Other = UI.Run(Function()
+                               Dim W As New Form
+                               Box = New TextBox With {.Text = "ab cd ef", .Width = 200}
+                               W.Controls.Add(Box)
+                               W.Show()
+                               W.Activate()
+                               Return W
+                           End Function)
+        Assert.True(UI.WaitFor(Function() Form.ActiveForm Is Other AndAlso Box.Focused))
+        UI.Run(Sub()
+                   Box.Select(3, 2)
+                   Word.checkWordOther()
+                   Assert.Equal("cd", Clipboard.GetText())
+                   Assert.Equal(2, Box.SelectionLength)
+                   Box.Select(3, 0)
+                   Clipboard.Clear()
+                   Assert.Equal("cd", Word.checkWordFromOther().Trim())
+                   Other.Close()
                End Sub)
     End Sub
 

@@ -58,6 +58,9 @@ Public Class LookupTests
         Assert.Equal("一百寜五", Strip.Lookup(F, "105")(0))
         Assert.Equal("", Strip.Lookup(F, "0")(0))
         Assert.Equal("", Strip.Lookup(F, "-3")(0))
+        Dim Bytes As Object = Nothing
+        Number_HanNom.ToByte("AB", Bytes)
+        Assert.Equal(CByte(66), Bytes(2))
     End Sub
 
     <Fact>
@@ -79,6 +82,10 @@ Public Class LookupTests
                    F.MNU_ChonChu.PerformClick()
                    Assert.Equal({"南", "男", ""}, Strip.Slots(F).Take(3))
                    F.CheckBox_Full.Checked = True
+                   Strip.Lookup(F, "25")
+                   UI.Raise(F.TB_Put_1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                   F.MNU_ChonChu.PerformClick()
+                   Assert.Equal("二十五", F.TB_Put_1.Text)
                End Sub)
         Assert.Equal(False, Query("HanNomLib.dbf", Marked))
     End Sub

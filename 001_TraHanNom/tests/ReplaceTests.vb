@@ -46,6 +46,53 @@ Public Class ReplaceTests
     End Sub
 
     <Fact>
+    Public Sub WithEveryRowDeleted_TheFirstEntryIsAddedThroughTheDialog()
+        Dim F = Strip.Main()
+        Query("Number.dbf", "CREATE TABLE Saved AS SELECT * FROM AutoReplace; DELETE FROM AutoReplace WHERE ID > 1")
+        Try
+            UI.Run(Sub()
+                       F.LoadAutoReplace()
+                       Main_s.AutoReplceDGV_SelectRow = 0
+                       Main_s.AutoReplceDGV_TopRow = 0
+                   End Sub)
+            Dim A = Window()
+            Dim Failure As Exception = Nothing
+            UI.Post(Sub()
+                        Try
+                            A.Cmd_Delete.PerformClick()
+                        Catch ex As Exception
+                            Failure = ex
+                        End Try
+                    End Sub)
+            UI.AnswerMessageBox(DialogResult.Yes)
+            UI.WaitFor(Function() A.DGV_AutoReplase.Rows.Count = 0)
+            Assert.Null(Failure)
+            Assert.Equal(0, A.DGV_AutoReplase.Rows.Count)
+            Dim E = UI.Run(Function()
+                               UI.Raise(A.DGV_AutoReplase, "OnDoubleClick", EventArgs.Empty)
+                               A.Cmd_Add.PerformClick()
+                               Return Program.Forms.frmEditAuto
+                           End Function)
+            UI.Post(Sub() E.cmd_Ok.PerformClick())
+            Assert.Equal("Phải nhập đầy đủ thông tin!", UI.AnswerMessageBox(DialogResult.OK))
+            UI.Run(Sub()
+                       Assert.True(E.Visible)
+                       Assert.Equal("1", E.TB_ID.Text)
+                       E.TB_ThayThe.Text = "NMADP"
+                       E.TB_Nom.Text = "南無阿彌陀佛"
+                       E.cmd_Ok.PerformClick()
+                       Assert.Equal(1, A.DGV_AutoReplase.Rows.Count)
+                   End Sub)
+            UI.Run(Sub() A.Close())
+            Assert.True(UI.WaitFor(Function() A.IsDisposed))
+            Assert.Equal("南無阿彌陀佛", Query("Number.dbf", "SELECT Nom FROM AutoReplace WHERE ID_Str = 'NMADP'"))
+        Finally
+            Query("Number.dbf", "DELETE FROM AutoReplace; INSERT INTO AutoReplace SELECT * FROM Saved; DROP TABLE Saved")
+            UI.Run(Sub() F.LoadAutoReplace())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CopyNomAndCopyViet_ThenClosingUnticksTheToggle()
         Dim A = Window()
         UI.Run(Sub()

@@ -96,6 +96,7 @@ Module Main_s
             RegGoHanNom = Registry.CurrentUser.CreateSubKey("QLHS_pagoda")
             RegGoHanNom.SetValue("GoHanNom_Basic", Path_Basic, RegistryValueKind.String)
             RegGoHanNom.SetValue("GoHanNom_Name", GoHanNom_Name, RegistryValueKind.String)
+            RegGoHanNom.Close()
             RegGoHanNom = Nothing
         Catch ex
         End Try
@@ -113,8 +114,8 @@ Module Main_s
         Dim ex As Exception
 
         FileNameNum = Path_Basic & "\data\Number.dbf"
-        ' Any error jumps to EndIt and silently ends the load. Whatever was filled before the
-        ' error stays.
+        ' Any error jumps to EndIt, which shows it and ends the load. Whatever was filled before
+        ' the error stays.
         On Error GoTo EndIt
 
         Nien = "年"
@@ -129,7 +130,7 @@ Module Main_s
         Sql = ""
         da_Num_Repl = Nothing
         Sql = "select * from NamALich_Can ORDER BY ID ASC"
-        If con_HanNom.State = ConnectionState.Closed Then
+        If con_Num.State = ConnectionState.Closed Then
             Call modul_ketnoi.ketnoi_Num(FileNameNum)
         End If
         da_Num_Repl = New OleDb.OleDbDataAdapter(Sql, con_Num)
@@ -196,7 +197,7 @@ Module Main_s
         Number_HanNom.Ty = SetNumberNom("ty")
 
 EndIt:
-       
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Critical, "Thông báo")
     End Sub
     ''' <summary>
     ''' Number_Text is passed as a parameter, so quotes in it cannot alter the query, and Nothing is

@@ -91,9 +91,9 @@ Module WordInput
                 Send2MSWord(TratuAuto_)
                 Exit Sub
             Case Active_Other
-                ' SendKeys reads characters such as +, ^, %, ~ and braces as key codes, not as
-                ' text.
-                My.Computer.Keyboard.SendKeys(TratuAuto_ & " ")
+                ' SendKeys reads characters such as +, ^, %, ~ and braces as key codes, so each one
+                ' is sent in braces as text.
+                My.Computer.Keyboard.SendKeys(System.Text.RegularExpressions.Regex.Replace(TratuAuto_, "[+^%~(){}\[\]]", "{$0}") & " ")
                 Releasekeys()
         End Select
 

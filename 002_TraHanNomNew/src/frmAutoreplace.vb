@@ -53,7 +53,7 @@ Public Class frmAutoreplace
         Next
     End Sub
     Private Sub DGV_AutoReplase_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV_AutoReplase.DoubleClick
-        If Main_s.AutoReplceDGV_SelectRow < DGV_AutoReplase.Rows.Count Then
+        If Main_s.AutoReplceDGV_SelectRow >= 0 And Main_s.AutoReplceDGV_SelectRow < DGV_AutoReplase.Rows.Count Then
             ' SelectedRows(0) needs a selected row. FullRowSelect makes the current row that row.
             Dim one_row As DataGridViewRow = DGV_AutoReplase.SelectedRows(0)
             Dim TextVN As String = one_row.Cells("Nom").Value
@@ -69,9 +69,9 @@ Public Class frmAutoreplace
     Private Sub DGV_AutoReplase_Edit()
         Me.Hide()
         ' The position is saved before unbinding, because clearing DataSource empties the grid's
-        ' rows.
+        ' rows. An empty grid has no current cell to save.
         Main_s.AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
-        Main_s.AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
+        If DGV_AutoReplase.CurrentCell IsNot Nothing Then Main_s.AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
         LoadData = True
         DGV_AutoReplase.DataSource = Nothing
         ' Editing opens the editor only for a selected row that exists in the table. Adding always
@@ -138,7 +138,7 @@ Public Class frmAutoreplace
     End Sub
 
     Private Sub DGV_AutoReplase_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV_AutoReplase.SelectionChanged
-        If Not LoadData Then
+        If Not LoadData And DGV_AutoReplase.CurrentCell IsNot Nothing Then
             Main_s.AutoReplceDGV_TopRow = DGV_AutoReplase.FirstDisplayedScrollingRowIndex
             Main_s.AutoReplceDGV_SelectRow = DGV_AutoReplase.CurrentCell.RowIndex
         End If

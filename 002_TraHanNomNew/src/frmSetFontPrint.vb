@@ -33,7 +33,7 @@ Public Class frmSetFontPrint
   Private Sub ListBoxFonts_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As _
 System.EventArgs) Handles ListBoxFonts.SelectedIndexChanged
     ' Assign the selected font name to the sample label.
-    Dim fSz As FontStyle
+    Dim fSz As Single
     Dim fSt As FontStyle
     ' Setting the text box fires TextChanged, which stores the name in the slot of whichever radio
     ' button is checked.
@@ -74,9 +74,9 @@ System.EventArgs) Handles Cmd_Apply.Click
 
     'New edit of the list
     Select Case e.KeyCode
-      ' Navigation and delete keys skip completion, otherwise Backspace would be undone by
-      ' refilling the match.
-      Case Keys.Back, Keys.Left, Keys.Right, Keys.Up, Keys.Delete, Keys.Down
+      ' Navigation, delete, Shift and Tab keys skip completion, otherwise Backspace would be
+      ' undone by refilling the match.
+      Case Keys.Back, Keys.Left, Keys.Right, Keys.Up, Keys.Delete, Keys.Down, Keys.Home, Keys.End, Keys.ShiftKey, Keys.Tab
       Case Else
         bIsEdit = True
     End Select

@@ -222,7 +222,7 @@ Partial Public Class frmTraHanNom
                 a = 10
                 ' Going back refills the slots from 10 downward. For example, Paegs 1 puts rows
                 ' 20..11 into slots 10..1.
-                For i = (Paegs + 1) * 10 To Paegs * 10 - 1 Step -1
+                For i = (Paegs + 1) * 10 To Paegs * 10 + 1 Step -1
                     Set_Arr_Put(a, i)
                     a -= 1
                 Next i
@@ -257,7 +257,6 @@ Partial Public Class frmTraHanNom
                 CheckUncheckTranNom(True)
             Case ConCMD_Remove_MENU
                 CheckUncheckTranNom(False)
-                Me.Dispose()
         End Select
     End Sub
 
@@ -360,7 +359,9 @@ Partial Public Class frmTraHanNom
 
     Private Sub CheckUncheckTranNom(ByVal Checked As Boolean)
         ' The row index is slot + Paegs * 10 - 1. For example, slot 3 on page 2 is zero-based row
-        ' 22, the same row Set_Arr_Put showed there.
+        ' 22, the same row Set_Arr_Put showed there. A slot with no row, such as a converted
+        ' number, changes nothing.
+        If Val(UniHexChecked) + Paegs * 10 > dt_HanNom.Rows.Count Then Exit Sub
         With dt_HanNom.Rows(Val(UniHexChecked) + Paegs * 10 - 1)
             .BeginEdit()
             .Item("Check") = Checked

@@ -86,7 +86,7 @@ Partial Public Class frmTraHanNom
         tmpVal = Mid(StrIn, 2, StrIn.Length - 1)
         Select Case Str_Test
             Case "N"
-                If IsNumeric(tmpVal) And Val(tmpVal) > 0 Then
+                If IsNumeric(tmpVal) And Val(tmpVal) > 0 And Val(tmpVal) <= Integer.MaxValue Then
                     tmpStr = NamAmLich(Val(tmpVal)) & Nien
                 End If
             Case "T"
@@ -373,6 +373,7 @@ Finish:
                 Arr_LB_Put(Cmd_Id).Visible = False
             Else
                 CheckUncheckTranNom(True)
+                MNU_ChonChu.Checked = True
                 Arr_TB_Put(Cmd_Id).BackColor = ColorMark
                 Arr_RT_Put(Cmd_Id).BackColor = ColorMark
                 Arr_LB_Put(Cmd_Id).Visible = True
@@ -518,11 +519,10 @@ Finish:
             cmd_Option.Text = Fix((i + 1) / RecordCount * 100).ToString & "%"
             Application.DoEvents()
 
-            ' A DBNull in UniHex, Nom or Viet throws here, since DBNull does not convert to
-            ' String.
-            str_UniHex_ = dt_Compare.Rows(i)("UniHex")
-            str_Nom = dt_Compare.Rows(i)("Nom")
-            Str_Viet = dt_Compare.Rows(i)("Viet")
+            ' A DBNull in UniHex, Nom or Viet reads as "" instead of throwing.
+            str_UniHex_ = CheckNullStr(dt_Compare.Rows(i)("UniHex"))
+            str_Nom = CheckNullStr(dt_Compare.Rows(i)("Nom"))
+            Str_Viet = CheckNullStr(dt_Compare.Rows(i)("Viet"))
 
             SearchWord = "UniHex = '" & Replace(str_UniHex_, "'", "''") & "' and Nom = '" & Replace(str_Nom, "'", "''") & "' and Viet = '" & Replace(Str_Viet, "'", "''") & "'"
             Str_Get = dt_HanNom.Select(SearchWord)

@@ -74,6 +74,10 @@ Public Class LookupTests
                    Assert.NotEqual(Color.FromArgb(128, 255, 128), F.TB_Put_2.BackColor)
                    F.MNU_ShowFull.PerformClick()
                    Assert.Equal({"𠊛", ""}, Strip.Slots(F).Take(2))
+                   Strip.Lookup(F, "25")
+                   UI.Raise(F.TB_Put_1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                   F.MNU_ChonChu.PerformClick()
+                   Assert.Equal("二十五", F.TB_Put_1.Text)
                End Sub)
         Assert.Equal(False, Query("HanNomLib.dbf", Marked))
     End Sub
