@@ -65,9 +65,9 @@ Public Class ReplaceTests
                         End Try
                     End Sub)
             UI.AnswerMessageBox(DialogResult.Yes)
-            UI.WaitFor(Function() A.DGV_AutoReplase.Rows.Count = 0)
+            Dim Emptied As Boolean = UI.WaitFor(Function() A.DGV_AutoReplase.Rows.Count = 0)
             Assert.Null(Failure)
-            Assert.Equal(0, A.DGV_AutoReplase.Rows.Count)
+            Assert.True(Emptied)
             Dim E = UI.Run(Function()
                                UI.Raise(A.DGV_AutoReplase, "OnDoubleClick", EventArgs.Empty)
                                A.Cmd_Add.PerformClick()
