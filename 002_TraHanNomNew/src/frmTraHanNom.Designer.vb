@@ -96,6 +96,9 @@ Partial Class frmTraHanNom
     Friend WithEvents MNU_Autocorrect As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cmd_Khac As System.Windows.Forms.Button
     Friend WithEvents MNU_SetFonts As System.Windows.Forms.ToolStripMenuItem
+    Protected WithEvents RT_Put_1 As System.Windows.Forms.RichTextBox
+    Protected WithEvents RT_Put_2 As System.Windows.Forms.RichTextBox
+    Protected WithEvents RT_Put_3 As System.Windows.Forms.RichTextBox
     Friend WithEvents RT_Put_4 As System.Windows.Forms.RichTextBox
     Friend WithEvents RT_Put_5 As System.Windows.Forms.RichTextBox
     Friend WithEvents RT_Put_6 As System.Windows.Forms.RichTextBox

@@ -1,4 +1,0 @@
-Partial Class frmTraHanNom
-    Inherits System.Windows.Forms.Form
-
-End Class
