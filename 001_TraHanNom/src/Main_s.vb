@@ -4,7 +4,7 @@
 ''' </summary>
 Module Main_s
 
-    Public RecordCount, Paegs As Integer
+    Public RecordCount, Page As Integer
     Public Show_Main As Boolean = False
     Public Repl_Edit As Boolean = True
     Public InsertWord As Boolean = False

@@ -200,19 +200,19 @@ Partial Public Class frmTraHanNom
     Public Sub SaveOptionfile()
         Dim Text_Path As String = Path_Basic + "\data\Option.ini"
 
-        Dim Read As StreamWriter
+        Dim Writer As StreamWriter
 
         ' Line one holds three booleans ("True|False|True"), and line two holds the form position
         ' "X|Y". The reader must keep this order.
         Dim LineTxt As String = CheckBox_Full.Checked.ToString + "|" + MNU_ConvertNumber.Checked.ToString + "|" + Check_AutoIns.Checked.ToString
         ' False overwrites the file. The data folder must already exist.
-        Read = New StreamWriter(Text_Path, False)
-        Read.WriteLine(LineTxt)
+        Writer = New StreamWriter(Text_Path, False)
+        Writer.WriteLine(LineTxt)
         LineTxt = Me.Location.X.ToString & "|" & Me.Location.Y.ToString
-        Read.WriteLine(LineTxt)
+        Writer.WriteLine(LineTxt)
 
 
-        Read.Close()
+        Writer.Close()
 
     End Sub
 
@@ -340,7 +340,7 @@ L0:
         ' The reload runs only when Show_Main is set, while the menu sync below always runs.
         If Show_Main = True Then
             OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-            LB_Page.Text = "P:" & Paegs
+            LB_Page.Text = "P:" & Page
             TraTu()
         End If
         MNU_ShowFull.Checked = CheckBox_Full.Checked

@@ -19,7 +19,7 @@ Partial Public Class frmTraHanNom
         Me.Text = "TraHanNom: Nom - Viet"
         LB_Tittle.Text = "Nôm - Việt"
         OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-        LB_Page.Text = "P:" & Paegs
+        LB_Page.Text = "P:" & Page
         Call TraTu()
     End Sub
 
@@ -59,11 +59,11 @@ Partial Public Class frmTraHanNom
                 Exit Sub
             End If
         Else
-            Paegs = 0
+            Page = 0
             iCmd = 1
-            ' Page Paegs is zero-based and shows rows Paegs*10+1 to Paegs*10+10, read at index
+            ' Page is zero-based and shows rows Page*10+1 to Page*10+10, read at index
             ' Puts-1. Page 2, for example, shows rows 21 to 30.
-            For Puts As Integer = (Paegs * 10) + 1 To (Paegs * 10) + 10
+            For Puts As Integer = (Page * 10) + 1 To (Page * 10) + 10
                 If Puts <= dt_HanNom.Rows.Count Then
                     Arr_Cmd_Put(iCmd).Enabled = True
                     Arr_TB_Put(iCmd).Enabled = True
@@ -85,12 +85,12 @@ Partial Public Class frmTraHanNom
     Sub enableCmdNext()
         ' Next is enabled only when rows exist beyond this page. With 25 records, page 1 enables
         ' it because 25 > 20, and page 2 does not because 25 > 30 is false.
-        If RecordCount > ((Paegs + 1) * 10) Then
+        If RecordCount > ((Page + 1) * 10) Then
             cmd_Next.Enabled = True
         Else
             cmd_Next.Enabled = False
         End If
-        If (Paegs * 10) > 0 Then
+        If (Page * 10) > 0 Then
             cmd_Previou.Enabled = True
         Else
             cmd_Previou.Enabled = False
@@ -103,15 +103,15 @@ Partial Public Class frmTraHanNom
         If RecordCount = 0 Then Exit Sub
         If Nexts Then
             ' The page moves forward only when the following page holds at least one row.
-            If RecordCount > ((Paegs * 10) + 10) Then
-                Paegs = Paegs + 1
-                LB_Page.Text = "P:" & Paegs
+            If RecordCount > ((Page * 10) + 10) Then
+                Page = Page + 1
+                LB_Page.Text = "P:" & Page
                 For iCmd = 1 To 10
                     Arr_TB_Put(iCmd).Text = ""
                     Arr_LB_Put(iCmd).Text = ""
                 Next
                 iCmd = 1
-                For i = (Paegs * 10) + 1 To (Paegs + 1) * 10
+                For i = (Page * 10) + 1 To (Page + 1) * 10
                     If i <= dt_HanNom.Rows.Count Then
                         Arr_Cmd_Put(iCmd).Enabled = True
                         Arr_TB_Put(iCmd).Enabled = True
@@ -128,16 +128,16 @@ Partial Public Class frmTraHanNom
                 Next
             End If
         Else
-            ' Going back needs Paegs to be at least 1, so Paegs never goes below 0.
-            If (Paegs * 10) >= 10 Then
-                Paegs = Paegs - 1
-                LB_Page.Text = "P:" & Paegs
+            ' Going back needs Page to be at least 1, so Page never goes below 0.
+            If (Page * 10) >= 10 Then
+                Page = Page - 1
+                LB_Page.Text = "P:" & Page
                 For iCmd = 1 To 10
                     Arr_TB_Put(iCmd).Text = ""
                     Arr_LB_Put(iCmd).Text = ""
                 Next
                 iCmd = 10
-                For i = (Paegs + 1) * 10 To (Paegs * 10) + 1 Step -1
+                For i = (Page + 1) * 10 To (Page * 10) + 1 Step -1
                     If i <= dt_HanNom.Rows.Count Then
                         Arr_Cmd_Put(iCmd).Enabled = True
                         Arr_TB_Put(iCmd).Enabled = True
@@ -164,7 +164,7 @@ Partial Public Class frmTraHanNom
         ' only reset the fade.
         If Show_Main Then
             OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-            LB_Page.Text = "P:" & Paegs
+            LB_Page.Text = "P:" & Page
             Call TraTu()
         End If
     End Sub

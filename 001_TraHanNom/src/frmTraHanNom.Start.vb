@@ -55,10 +55,8 @@ Partial Public Class frmTraHanNom
     Private Sub TraHanNom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     End Sub
     Private Sub TraHanNom_HandleCreated(sender As Object, e As EventArgs) Handles MyBase.HandleCreated
-        Dim TraHanHandle As IntPtr = New IntPtr(0)
-        Dim TraNomHandle As IntPtr = New IntPtr(0)
-        TraHanHandle = WinAPI.FindWindow(vbNullString, "TraHanNom: Nom - Viet")
-        TraNomHandle = WinAPI.FindWindow(vbNullString, "TraHanNom: Han - Viet")
+        Dim TraNomHandle As IntPtr = WinAPI.FindWindow(vbNullString, "TraHanNom: Nom - Viet")
+        Dim TraHanHandle As IntPtr = WinAPI.FindWindow(vbNullString, "TraHanNom: Han - Viet")
         ' The sum equals this form's handle only when one title finds this window and the other
         ' finds none.
         ParenthWndOpened = TraHanHandle + TraNomHandle
@@ -101,7 +99,7 @@ Partial Public Class frmTraHanNom
 
         modul_ketnoi.OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
         ' This is read after OpenRecort so that it shows the page count from this search.
-        LB_Page.Text = "P:" + CStr(Paegs)
+        LB_Page.Text = "P:" + CStr(Page)
         TraTu()
     End Sub
 End Class

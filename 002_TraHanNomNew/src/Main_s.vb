@@ -6,7 +6,7 @@ Module Main_s
     Public Table_Select As String
     Public Arr_RT_Put(10) As RichTextBox
     Public RecordCount As Integer
-    Public Paegs As Integer
+    Public Page As Integer
     Public Show_Main As Boolean = False
     Public Repl_Edit As Boolean = True
     Public InsertWord As Boolean = False

@@ -390,7 +390,7 @@ Finish:
         ' case.
         If Show_Main Then
             OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-            LB_Page.Text = "P:" & Paegs
+            LB_Page.Text = "P:" & Page
             TraTu()
         End If
         MNU_ShowFull.Checked = CheckBox_Full.Checked

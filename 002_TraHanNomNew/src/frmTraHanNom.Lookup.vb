@@ -32,7 +32,7 @@ Partial Public Class frmTraHanNom
 
 
         modul_ketnoi.OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-        LB_Page.Text = ("P:" & Main_s.Paegs)
+        LB_Page.Text = ("P:" & Main_s.Page)
         TraTu()
 
     End Sub
@@ -51,7 +51,7 @@ Partial Public Class frmTraHanNom
         SetButtomLib_Sel()
 
         modul_ketnoi.OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-        LB_Page.Text = ("P:" & Main_s.Paegs)
+        LB_Page.Text = ("P:" & Main_s.Page)
         TraTu()
 
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class frmTraHanNom
         SetButtomLib_Sel()
 
         modul_ketnoi.OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-        LB_Page.Text = ("P:" & Main_s.Paegs)
+        LB_Page.Text = ("P:" & Main_s.Page)
         TraTu()
 
     End Sub
@@ -113,11 +113,11 @@ Partial Public Class frmTraHanNom
             End If
         Else
             ' Every new lookup starts again from the first page.
-            Paegs = 0
+            Page = 0
             a = 1
-            ' Paegs is zero-based and rows are one-based, so page 0 shows rows 1..10 and page 2
+            ' Page is zero-based and rows are one-based, so page 0 shows rows 1..10 and page 2
             ' shows rows 21..30.
-            For i = Paegs * 10 + 1 To Paegs * 10 + 10
+            For i = Page * 10 + 1 To Page * 10 + 10
                 Set_Arr_Put(a, i)
                 a += 1
             Next i
@@ -128,13 +128,13 @@ Partial Public Class frmTraHanNom
     Public Sub enableCmdNext()
         ' Next is enabled only when rows remain past this page. With 25 rows, page 1 (rows 11..20)
         ' allows Next but page 2 does not.
-        If Main_s.RecordCount > (Paegs + 1) * 10 Then
+        If Main_s.RecordCount > (Page + 1) * 10 Then
             cmd_Next.Enabled = True
         Else
             cmd_Next.Enabled = False
         End If
         ' Previous is enabled on any page after page 0.
-        If Paegs * 10 > 0 Then
+        If Page * 10 > 0 Then
             cmd_Previou.Enabled = True
         Else
             cmd_Previou.Enabled = False
@@ -206,23 +206,23 @@ Partial Public Class frmTraHanNom
         Next
 
         If Nexts Then
-            If RecordCount > Paegs * 10 + 10 Then
-                Paegs = Paegs + 1
-                LB_Page.Text = "P:" & Paegs
+            If RecordCount > Page * 10 + 10 Then
+                Page = Page + 1
+                LB_Page.Text = "P:" & Page
                 a = 1
-                For i = Paegs * 10 + 1 To (Paegs + 1) * 10
+                For i = Page * 10 + 1 To (Page + 1) * 10
                     Set_Arr_Put(a, i)
                     a += 1
                 Next i
             End If
         Else
-            If Paegs * 10 >= 10 Then
-                Paegs = Paegs - 1
-                LB_Page.Text = "P:" & Paegs
+            If Page * 10 >= 10 Then
+                Page = Page - 1
+                LB_Page.Text = "P:" & Page
                 a = 10
-                ' Going back refills the slots from 10 downward. For example, Paegs 1 puts rows
+                ' Going back refills the slots from 10 downward. For example, Page 1 puts rows
                 ' 20..11 into slots 10..1.
-                For i = (Paegs + 1) * 10 To Paegs * 10 + 1 Step -1
+                For i = (Page + 1) * 10 To Page * 10 + 1 Step -1
                     Set_Arr_Put(a, i)
                     a -= 1
                 Next i
@@ -237,7 +237,7 @@ Partial Public Class frmTraHanNom
         Me.Opacity = 1 '(100)
         If Main_s.Show_Main Then
             modul_ketnoi.OpenRecort(Trim(TB_InPut.Text), CheckBox_Full.Checked)
-            LB_Page.Text = ("P:" & Main_s.Paegs)
+            LB_Page.Text = ("P:" & Main_s.Page)
             TraTu()
         End If
     End Sub
@@ -358,11 +358,11 @@ Partial Public Class frmTraHanNom
     End Function
 
     Private Sub CheckUncheckTranNom(ByVal Checked As Boolean)
-        ' The row index is slot + Paegs * 10 - 1. For example, slot 3 on page 2 is zero-based row
+        ' The row index is slot + Page * 10 - 1. For example, slot 3 on page 2 is zero-based row
         ' 22, the same row Set_Arr_Put showed there. A slot with no row, such as a converted
         ' number, changes nothing.
-        If Val(UniHexChecked) + Paegs * 10 > dt_HanNom.Rows.Count Then Exit Sub
-        With dt_HanNom.Rows(Val(UniHexChecked) + Paegs * 10 - 1)
+        If Val(UniHexChecked) + Page * 10 > dt_HanNom.Rows.Count Then Exit Sub
+        With dt_HanNom.Rows(Val(UniHexChecked) + Page * 10 - 1)
             .BeginEdit()
             .Item("Check") = Checked
             .EndEdit()
