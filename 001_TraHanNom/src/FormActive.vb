@@ -109,7 +109,6 @@ Module FormActive
         Return Dir(ExePath)
     End Function
     Public Sub CheckedActive()
-        Dim strActive As String
         Dim strclsnTitle As String
         Dim strclsnModuleName As String
         Dim hWnd As String

@@ -58,11 +58,6 @@ Module Main_s
 
 
     Sub Main()
-        Dim hWnd1 As New IntPtr(0)
-        Dim hWnd2 As New IntPtr(0)
-        hWnd1 = WinAPI.FindWindow(vbNullString, "TraHanNom: Nom - Viet")
-        hWnd2 = WinAPI.FindWindow(vbNullString, "TraHanNom: Han - Viet")
-        hWnd1.ToInt32()
         ' Path_Basic must be set first because LoadNumber builds its database path from it.
         Path_Basic = Application.StartupPath
         Regedit.WriteReg(Path_Basic)

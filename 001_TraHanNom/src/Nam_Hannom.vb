@@ -3,9 +3,6 @@ Module Nam_Hannom
     Public Nien, Tue, Nhat, Nguyet, De, Tuan As String
 
     Public Function NamAmLich(ByVal Nam_Num As Integer) As String
-        Dim Nam_CanChi, Nam_Can, Nam_Chi As String
-        Nam_CanChi = ""
-        Nam_Can = ""
         ' Stems repeat every 10 years and branches every 12, so 2024 gives indexes 4 and 8.
         Dim x = Nam_Num Mod 10 ' Tìm num của Can 
         Dim y = Nam_Num Mod 12 ' Tìm num của Chi 

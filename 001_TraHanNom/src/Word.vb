@@ -299,7 +299,7 @@ ERROR_HANDLER:
     Public Function checkWordFromOther() As String
         Dim tempStr As String
         Dim Exited As Boolean
-        Dim iStart, iEnd, i As Integer
+        Dim iEnd, i As Integer
         i = 0
         Exited = False
         Do While Not Exited

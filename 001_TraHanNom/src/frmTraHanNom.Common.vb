@@ -17,7 +17,6 @@ Partial Public Class frmTraHanNom
         If SendKeyed = False Then
             ' Cleared on each key so that only a combination from this press can start the timer.
             Key_SetFunction = ""
-            Dim Modifiers = e.Modifiers
             If e.Control Then
                 Select Case e.KeyCode
                     Case Keys.Space
@@ -91,8 +90,6 @@ Partial Public Class frmTraHanNom
         dt_Num_Repl = Nothing
         dt_Num_Repl = New System.Data.DataTable
         da_Num_Repl.Fill(dt_Num_Repl)
-
-        Dim nRows As Int32 = dt_Num_Repl.Rows.Count
     End Sub
     Protected Overrides Sub WndProc(ByRef m As Message)
         Select Case m.Msg

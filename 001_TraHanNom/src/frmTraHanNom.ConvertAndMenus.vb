@@ -22,7 +22,6 @@ Partial Public Class frmTraHanNom
         FillString = "ID_Str = '" & UCase(StrIn).Replace("'", "''") & "'"
 
         dt_Num_Repl.DefaultView.RowFilter = FillString
-        Dim Rows As Integer = dt_Num_Repl.DefaultView.Count
         If dt_Num_Repl.DefaultView.Count > 0 Then
             Defaul = CStr(dt_Num_Repl.DefaultView(0).Item("Nom"))
         End If
@@ -255,7 +254,6 @@ Partial Public Class frmTraHanNom
             newLocation.Y = Me.Location.Y + (e.Y - MouseDownY)
 
             Me.Location = newLocation
-            newLocation = New Point
         End If
         ' Any mouse movement, including over TB_InPut, restores full opacity and resets
         ' OpacityTime.
@@ -289,7 +287,6 @@ Partial Public Class frmTraHanNom
         newLocation.X = Me.Location.X + (cmd_Option.Location.X + MouseDownX)
         newLocation.Y = Me.Location.Y + (cmd_Option.Location.Y + MouseDownY)
         ContextMenuStripTasbar.Show(newLocation)
-        newLocation = New Point
 
     End Sub
 

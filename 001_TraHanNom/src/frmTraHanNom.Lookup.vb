@@ -248,8 +248,6 @@ Partial Public Class frmTraHanNom
             Case Else
                 ' do nothing
         End Select
-
-        selectedItem = Nothing
     End Sub
 
     Private Sub ToggleButton_QLHS_CheckedChanged(sender As Object, e As EventArgs) Handles ToggleButton_QLHS.CheckedChanged
@@ -389,7 +387,6 @@ Partial Public Class frmTraHanNom
     Private Sub TimerOpacity_Tick(sender As Object, e As EventArgs) Handles TimerOpacity.Tick
         ' If any step fails, the rest is skipped, including the fade step for this tick.
         On Error GoTo L0
-        Dim ThreadID As Integer
         Call CheckedActive()
         ' The insert toggles follow whichever application was detected as active on each tick.
         Select Case Active_SetFunction
@@ -403,7 +400,6 @@ Partial Public Class frmTraHanNom
             Case "ActiveOther"
                 If ToggleButton_Ins.Checked Then ToggleButton_Ins.Checked = False
             Case "ActiveTraHannom"
-                ThreadID = 1
         End Select
 
         If OpacityTime > OpacityValueBottom Then

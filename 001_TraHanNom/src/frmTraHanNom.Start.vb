@@ -1,6 +1,5 @@
 Imports TraHanNom.modul_ketnoi
 Imports System.Drawing.Font
-Imports TraHanNom.Auto_Replace
 Imports Microsoft.Win32
 
 Partial Public Class frmTraHanNom

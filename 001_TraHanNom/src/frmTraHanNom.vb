@@ -1,4 +1,3 @@
-Imports TraHanNom.NativeMethods
 Imports System.Threading
 Imports Microsoft.Win32
 Imports System.Runtime.InteropServices

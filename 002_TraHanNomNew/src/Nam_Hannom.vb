@@ -11,9 +11,6 @@ Module Nam_Hannom
     Function NamAmLich(ByVal Nam_Num As Integer) As String
         Dim Can_Num As Integer
         Dim Chi_Num As Integer
-        Dim NamLich_Str As String = ""
-        Dim NamLich As String
-        NamLich = ""
         Can_Num = Nam_Num Mod 10
         Chi_Num = Nam_Num Mod 12
         NamAmLich = NamAmLich_Can(Can_Num) & "" & NamAmLich_Chi(Chi_Num)

@@ -17,13 +17,10 @@ Partial Public Class frmTraHanNom
         ' expression stays valid, e.g. O'A becomes ID_Str = 'O''A'.
         FindType = "ID_Str = '" & Replace(UCase(StrIn), "'", "''") & "'"
         dt_Num_Repl.DefaultView.RowFilter = FindType
-        Dim n As Integer = dt_Num_Repl.DefaultView.Count
-        ' This acts as an If: when several rows share the same ID_Str, only the first row of the
-        ' view is used.
-        While dt_Num_Repl.DefaultView.Count > 0
+        ' When several rows share the same ID_Str, only the first row of the view is used.
+        If dt_Num_Repl.DefaultView.Count > 0 Then
             tmpStr = dt_Num_Repl.DefaultView(0)("Nom")
-            Exit While
-        End While
+        End If
         ' The filter stays on the shared DefaultView until cleared, so it is reset before anything
         ' else reads the view.
         dt_Num_Repl.DefaultView.RowFilter = ""
@@ -294,7 +291,6 @@ Finish:
             Me.Location = temp
             ' The position is saved as "X|Y" on every move event, not only when the drag ends.
             WReg("QLHS_pagoda\TraHanNom", "StrLocation", Me.Location.X.ToString & "|" & Me.Location.Y.ToString, Microsoft.Win32.RegistryValueKind.String)
-            temp = Nothing
         End If
         ' Any mouse movement over these controls makes the form fully opaque and sets OpacityTime
         ' back to OpacityValueTop.
@@ -324,8 +320,6 @@ Finish:
         Pnt.X = Me.Location.X + (cmd_Option.Location.X + MouseDownX)
         Pnt.Y = Me.Location.Y + (cmd_Option.Location.Y + MouseDownY)
         ContextMenuOptions.Show(Pnt)
-
-        Pnt = Nothing
     End Sub
 
     Private Sub MNU_Replace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MNU_Replace.Click, MNU_Replace_1.Click

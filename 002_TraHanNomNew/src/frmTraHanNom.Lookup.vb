@@ -392,7 +392,6 @@ Partial Public Class frmTraHanNom
     Private Sub TimerOpacity_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerOpacity.Tick
         On Error GoTo KetThuc
         FormActive.CheckedActive()
-        Dim QLHS As Integer
 
         ' Each tick matches the toggles to the window that is currently active. ActiveQLHS forces
         ' both on, ActiveMSWord forces Ins on and QLHS off, and ActiveOther forces Ins off.
@@ -407,7 +406,6 @@ Partial Public Class frmTraHanNom
             Case "ActiveOther"
                 If ToggleButton_Ins.Checked Then ToggleButton_Ins.Checked = False
             Case "ActiveTraHannom"
-                QLHS = 1
         End Select
 
         If OpacityTime > OpacityValueBottom Then
