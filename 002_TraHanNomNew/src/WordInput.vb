@@ -172,9 +172,9 @@ Module WordInput
     Public Function ImportFromWord() As String
 
         Dim currentDoc
-        Dim tempstr8, strTra8 As String
-        Dim start8 As Integer
-        Dim aaa As Object
+        Dim DocText, strTra As String
+        Dim SelStart As Integer
+        Dim StoryType As Object
         Dim WordStartSelection, WordEndSelection As Integer
         Application.DoEvents()
         ' Every lookup attaches again to the running Word instance; GetObject with no path raises
@@ -186,38 +186,34 @@ Module WordInput
         SelectionfontName = currentSelection.Font.Name
         WordStartSelection = 0
         WordEndSelection = 0
-        start8 = currentSelection.Start
+        SelStart = currentSelection.Start
 
-        strTra8 = Trim(currentSelection.Range.Text)
-        Dim LengthWindows
-        Dim LengthText As Integer
+        strTra = Trim(currentSelection.Range.Text)
         ' A nonblank selection is returned trimmed as it is; the word search runs only on an empty
         ' selection.
-        If strTra8 = "" Then
-            aaa = currentSelection.StoryType
+        If strTra = "" Then
+            StoryType = currentSelection.StoryType
 
             ' StoryType 1 is the main text story; headers, footnotes and other stories go through
             ' the cursor walk.
-            If aaa = 1 Then
-                tempstr8 = currentDoc.Range.Text
+            If StoryType = 1 Then
+                DocText = currentDoc.Range.Text
 
-                LengthWindows = currentSelection.Storylength
-                LengthText = Len(tempstr8)
                 ' Character offsets in the document text line up with Selection.Start only when
                 ' the story length equals the text length. Otherwise the slower cursor walk is
                 ' used.
-                If currentSelection.Storylength = Len(tempstr8) Then
+                If currentSelection.Storylength = Len(DocText) Then
 
                     ' Selection.Start counts the characters before the cursor, so as a 1-based Mid
                     ' position it names the character just left of the cursor. The retry with
-                    ' start8 + 1 reads the character to its right.
-                    strTra8 = checkWordFromText(tempstr8, start8, WordStartSelection, WordEndSelection)
+                    ' SelStart + 1 reads the character to its right.
+                    strTra = checkWordFromText(DocText, SelStart, WordStartSelection, WordEndSelection)
 
-                    If strTra8 = "" Then
-                        strTra8 = checkWordFromText(tempstr8, start8 + 1, WordStartSelection, WordEndSelection)
+                    If strTra = "" Then
+                        strTra = checkWordFromText(DocText, SelStart + 1, WordStartSelection, WordEndSelection)
 
                     End If
-                    If strTra8.Trim <> "" Then
+                    If strTra.Trim <> "" Then
 
 
                         ' The offsets are already 0-based and end-exclusive, so they select the
@@ -227,12 +223,12 @@ Module WordInput
                     End If
                 Else
 
-                    strTra8 = checkWordFromMSWordOld(currentSelection, 1)
+                    strTra = checkWordFromMSWordOld(currentSelection, 1)
 
                 End If
             Else
 
-                strTra8 = checkWordFromMSWordOld(currentSelection, 1)
+                strTra = checkWordFromMSWordOld(currentSelection, 1)
             End If
         End If
 
@@ -240,7 +236,7 @@ Module WordInput
         MSWord = Nothing
 
 
-        Return strTra8
+        Return strTra
 
     End Function
 

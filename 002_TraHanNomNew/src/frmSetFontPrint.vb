@@ -66,7 +66,7 @@ System.EventArgs) Handles Cmd_Apply.Click
   Private Sub TB_FontName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_FontName.KeyUp
     Dim bIsEdit As Boolean
     Dim nCurr%
-    Dim sIEd$
+    Dim sTyped$
 
     Dim oThis As TextBox
     Dim m_oItem As Object, sItem As String
@@ -81,15 +81,15 @@ System.EventArgs) Handles Cmd_Apply.Click
         bIsEdit = True
     End Select
     If Not bIsEdit Then Exit Sub
-    sIEd = oThis.Text
-    nCurr = ListBoxFonts.FindString(sIEd)
+    sTyped = oThis.Text
+    nCurr = ListBoxFonts.FindString(sTyped)
     If nCurr >= 0 Then 'the list have item begin by the edit text
       m_oItem = ListBoxFonts.Items.Item(nCurr)
       sItem = ListBoxFonts.GetItemText(m_oItem)
       oThis.Text = sItem
       ' The completed tail stays selected so the next keystroke replaces it, e.g. "Tah" becomes
       ' "Tahoma" with selection starting at 3.
-      oThis.SelectionStart = sIEd.Length
+      oThis.SelectionStart = sTyped.Length
       oThis.SelectionLength = oThis.Text.Length
       ListBoxFonts.Text = oThis.Text
     Else

@@ -251,8 +251,8 @@ Partial Public Class frmTraHanNom
     End Sub
 
     Private Sub CMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim GGCM As MenuItem = CType(sender, MenuItem)
-        Select Case GGCM.Text
+        Dim selectedItem As MenuItem = CType(sender, MenuItem)
+        Select Case selectedItem.Text
             Case ConCMD_Add_MENU
                 CheckUncheckTranNom(True)
             Case ConCMD_Remove_MENU
@@ -321,21 +321,21 @@ Partial Public Class frmTraHanNom
     End Sub
 
     Private Sub cmd_Put_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Put_1.Click, cmd_Put_2.Click, cmd_Put_3.Click, cmd_Put_4.Click, cmd_Put_5.Click, cmd_Put_6.Click, cmd_Put_7.Click, cmd_Put_8.Click, cmd_Put_9.Click, cmd_Put_10.Click
-        Dim Tewords As String = sender.name
+        Dim STr As String = sender.name
         ' The slot number is taken from the control name. "cmd_Put_10" gives "10". The requested
         ' length is longer than needed, and Mid stops at the end of the string.
-        Cmd_Id = Int(Mid(Tewords, "cmd_Put_".Length + 1, Tewords.Length - 1))
-        Tewords = Arr_TB_Put(Cmd_Id).Text
-        SendApp_PutCmd(Tewords)
+        Cmd_Id = Int(Mid(STr, "cmd_Put_".Length + 1, STr.Length - 1))
+        STr = Arr_TB_Put(Cmd_Id).Text
+        SendApp_PutCmd(STr)
     End Sub
 
     Private Sub TB_Put_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Put_1.Click, TB_Put_2.Click, TB_Put_3.Click, TB_Put_4.Click, TB_Put_5.Click, TB_Put_7.Click, TB_Put_6.Click, TB_Put_8.Click, TB_Put_9.Click, TB_Put_10.Click, RT_Put_1.Click, RT_Put_2.Click, RT_Put_3.Click
-        Dim Tewords As String = sender.name
+        Dim STr As String = sender.name
         ' "RT_Put_" has the same length as "TB_Put_", so the RT overlays parse to the same slot
         ' number.
-        Cmd_Id = Int(Mid(Tewords, "TB_Put_".Length + 1, Tewords.Length - 1))
-        Tewords = Arr_TB_Put(Cmd_Id).Text
-        SendApp_PutCmd(Tewords)
+        Cmd_Id = Int(Mid(STr, "TB_Put_".Length + 1, STr.Length - 1))
+        STr = Arr_TB_Put(Cmd_Id).Text
+        SendApp_PutCmd(STr)
     End Sub
 
     Shared Function CheckUncheckTratu(ByVal conn As OleDbConnection, ByVal Table As String) As OleDbDataAdapter
@@ -372,14 +372,14 @@ Partial Public Class frmTraHanNom
     End Sub
 
     Private Sub TB_Put_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Put_1.GotFocus, TB_Put_2.GotFocus, TB_Put_3.GotFocus, TB_Put_4.GotFocus, TB_Put_5.GotFocus, TB_Put_7.GotFocus, TB_Put_6.GotFocus, TB_Put_8.GotFocus, TB_Put_9.GotFocus, TB_Put_10.GotFocus, RT_Put_1.GotFocus, RT_Put_2.GotFocus, RT_Put_3.GotFocus
-        Dim Tewords As String = sender.name
-        Cmd_Id = Int(Mid(Tewords, "TB_Put_".Length + 1, Tewords.Length - 1))
+        Dim STr As String = sender.name
+        Cmd_Id = Int(Mid(STr, "TB_Put_".Length + 1, STr.Length - 1))
 
     End Sub
 
     Private Sub TB_Put_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TB_Put_1.MouseDown, TB_Put_2.MouseDown, TB_Put_3.MouseDown, TB_Put_4.MouseDown, TB_Put_5.MouseDown, TB_Put_7.MouseDown, TB_Put_6.MouseDown, TB_Put_8.MouseDown, TB_Put_9.MouseDown, TB_Put_10.MouseDown, RT_Put_1.MouseDown, RT_Put_2.MouseDown, RT_Put_3.MouseDown
-        Dim Tewords As String = sender.name
-        Cmd_Id = Int(Mid(Tewords, "TB_Put_".Length + 1, Tewords.Length - 1))
+        Dim STr As String = sender.name
+        Cmd_Id = Int(Mid(STr, "TB_Put_".Length + 1, STr.Length - 1))
         ' The slot is kept as text for CheckUncheckTranNom, which reads it back with Val.
         UniHexChecked = Cmd_Id
 
@@ -463,8 +463,8 @@ KetThuc:
         ' Cmd_Id holds the slot set by the last click, focus or mouse-down, so F-keys act on that
         ' slot.
         If Arr_TB_Put(Cmd_Id).Enabled = True Then
-            Dim Tewords As String = Arr_TB_Put(Cmd_Id).Text
-            SendApp_PutCmd(Tewords)
+            Dim STr As String = Arr_TB_Put(Cmd_Id).Text
+            SendApp_PutCmd(STr)
         End If
 
     End Sub
@@ -491,41 +491,41 @@ KetThuc:
 
 
     Public Sub TranAndSend(ByVal TraTuWord_ As String)
-        Dim OjArray = ""
+        Dim OutPutStr = ""
         If TraTuWord_ <> "" Then
             If Rigister Then
-                OjArray = findAuto(TraTuWord_)
+                OutPutStr = findAuto(TraTuWord_)
             End If
         Else
             Exit Sub
         End If
 
-        If OjArray <> "" Then
+        If OutPutStr <> "" Then
             ' A result that starts or ends with "*" goes to the dictionary form, opened if needed,
             ' instead of being inserted.
-            If Mid(OjArray, OjArray.Length, 1) = "*" Or (Mid(OjArray, 1, 1) = "*") Then
+            If Mid(OutPutStr, OutPutStr.Length, 1) = "*" Or (Mid(OutPutStr, 1, 1) = "*") Then
                 If MNU_TuDien.Checked = False Then
                     TraTD_Dis_Key = True
                     MNU_TuDien.Checked = True
                     frmMenufindComp.Show(Me)
                 End If
-                frmMenufindComp.TB_TRatu.Text = OjArray
-                OjArray = ""
+                frmMenufindComp.TB_TRatu.Text = OutPutStr
+                OutPutStr = ""
             Else
                 TB_InPut.Text = ""
                 ' A direct auto result sends with Cmd_Id 0, while a findArray result uses slot 1.
                 Cmd_Id = 0
-                SendWord2App(OjArray)
+                SendWord2App(OutPutStr)
             End If
         Else
             ' findArray runs only when auto-insert is checked and Rigister is set.
-            If Check_AutoIns.Checked Then If Rigister Then OjArray = findArray(TraTuWord_)
+            If Check_AutoIns.Checked Then If Rigister Then OutPutStr = findArray(TraTuWord_)
             'tra on dice
             If ConvertArr = False Then TB_InPut.Text = TraTuWord_
 
-            If OjArray <> "" Then
+            If OutPutStr <> "" Then
                 Cmd_Id = 1
-                SendWord2App(OjArray)
+                SendWord2App(OutPutStr)
             Else
                 TB_InPut.Text = TraTuWord_
                 ' When nothing is found, the word stays in the input box and a minimized window is

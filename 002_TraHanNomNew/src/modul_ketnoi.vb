@@ -87,7 +87,7 @@ Module modul_ketnoi
     ''' table and rebinds the grid in frmMenufindComp.
     ''' </summary>
     Sub OpenRecort_findComp(ByVal Criteria As String, ByVal Viet As String)
-        Dim SB As BindingSource
+        Dim BindSource_findComp As BindingSource
         If con_findComp.State = ConnectionState.Closed Then
             Call ketnoi_findComp(FileNameHamNomLib)
         End If
@@ -97,9 +97,9 @@ Module modul_ketnoi
         dt_findComp = New DataTable
         da_findComp.Fill(dt_findComp)
 
-        SB = New BindingSource
-        SB.DataSource = dt_findComp
-        frmMenufindComp.DGV_findComp.DataSource = SB
+        BindSource_findComp = New BindingSource
+        BindSource_findComp.DataSource = dt_findComp
+        frmMenufindComp.DGV_findComp.DataSource = BindSource_findComp
     End Sub
 
     ''' <summary>
