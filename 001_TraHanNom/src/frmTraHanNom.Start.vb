@@ -71,8 +71,8 @@ Partial Public Class frmTraHanNom
         ' With TransparencyKey equal to BackColor, the background is drawn transparent.
         Me.Width = 71
         Me.Height = 574
-        Me.BackColor = (System.Drawing.Color.Aqua)
-        Me.TransparencyKey = (System.Drawing.Color.Aqua)
+        Me.BackColor = System.Drawing.Color.Aqua
+        Me.TransparencyKey = System.Drawing.Color.Aqua
 
         InstallHooks()
         Show_Main = True
